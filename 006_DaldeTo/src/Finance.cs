@@ -380,7 +380,7 @@ public sealed class FinanceCalculation
                     CompanyId = AcRow["compid"].ToString();
                     if (string.IsNullOrEmpty(AcRow["compid"].ToString()))
                     {
-                        System.Windows.MessageBox.Show("Company Set to Default");
+                        System.Windows.Forms.MessageBox.Show("Company Set to Default");
                         strsql = "Update account SET Company = 1 WHERE account.id = '" + SqlText(Acno) + "'";
                         DbConnectSqlClient.ExecuteQuery(strsql, "");
                         CompanyId = "1";

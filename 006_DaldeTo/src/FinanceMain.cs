@@ -12,6 +12,50 @@ namespace DaldeTo;
 
 public partial class FinanceMain : Form
 {
+	public FinanceMain()
+	{
+		InitializeComponent();
+		LblMessage = new Label { Name = "LblMessage", Dock = DockStyle.Bottom, Text = "Welcome" };
+		Controls.Add(LblMessage);
+		Shown += FinanceMain_Shown;
+		UserDefineToolStripMenuItem.Click += UserDefineToolStripMenuItem_Click;
+		DueReportToolStripMenuItem1.Click += DueReportToolStripMenuItem1_Click;
+		RecoveryToolStripMenuItem.Click += RecoveryToolStripMenuItem_Click;
+		POSReportToolStripMenuItem2.Click += POSReportToolStripMenuItem2_Click;
+		BusinessDoneToolStripMenuItem2.Click += BusinessDoneToolStripMenuItem2_Click;
+		TimeGivenReportToolStripMenuItem.Click += TimeGivenReportToolStripMenuItem_Click;
+		NPACasesToolStripMenuItem.Click += NPACasesToolStripMenuItem_Click;
+		ToolStripMenuItem1.Click += ToolStripMenuItem1_Click;
+		ToolStripMenuItem2.Click += ToolStripMenuItem2_Click;
+		ToolStripMenuItem3.Click += ToolStripMenuItem3_Click;
+		DisbursmentPendingToolStripMenuItem.Click += DisbursmentPendingToolStripMenuItem_Click;
+		LoanEntriesNotPassedInAccountToolStripMenuItem.Click += LoanEntriesNotPassedInAccountToolStripMenuItem_Click;
+		AllAddressToolStripMenuItem.Click += AllAddressToolStripMenuItem_Click;
+		SeizingVoucherReportToolStripMenuItem.Click += SeizingVoucherReportToolStripMenuItem_Click;
+		PayInSlipToolStripMenuItem.Click += PayInSlipToolStripMenuItem_Click;
+		DepositedChequesToolStripMenuItem.Click += DepositedChequesToolStripMenuItem_Click;
+		IconButton6.Click += IconButton6_Click;
+		LblTR.Click += LblTR_Click;
+		IconPictureBox2.Click += IconPictureBox2_Click;
+		CheckBox1.CheckedChanged += CheckBox1_CheckedChanged_1;
+		CheckBox2.CheckedChanged += CheckBox2_CheckedChanged;
+	}
+
+	/// <summary>Opens the due report of the accounts in a recovery bar's dues bucket.</summary>
+	private void ShowDuesBucket(string duesFilter)
+	{
+		new DueReport
+		{
+			ReportExtraSearch = duesFilter
+		}.Show();
+	}
+
+	private void ProgressBar2_Click(object sender, EventArgs e) => ShowDuesBucket(" ISNULL(VACCOUNT.Dues,0) BETWEEN 2 AND 4");
+
+	private void ProgressBar3_Click(object sender, EventArgs e) => ShowDuesBucket(" ISNULL(VACCOUNT.Dues,0) BETWEEN 5 AND 8");
+
+	private void ProgressBar4_Click_1(object sender, EventArgs e) => ShowDuesBucket(" ISNULL(VACCOUNT.Dues,0) > 8");
+
 	/// <summary>
 	/// Paints a bar as a filled strip scaled to Value/Maximum with a centred caption. It reads the
 	/// sender late-bound, so any control exposing Tag, Value, Maximum, Width, Height,
@@ -152,7 +196,7 @@ public partial class FinanceMain : Form
 
 	private void ToolStripMenuItem1_Click(object sender, EventArgs e)
 	{
-		new Report("Select Case DISTINCT TITLE , ROW_NUMBER() OVER ( ORDER BY Title DESC  ) As ID  FROM ATASK", blnClose: true, "VACCOUNT")
+		new Report("Select DISTINCT TITLE , ROW_NUMBER() OVER ( ORDER BY Title DESC  ) As ID  FROM ATASK", blnClose: true, "VACCOUNT")
 		{
 			TopLevel = true,
 			TopMost = false

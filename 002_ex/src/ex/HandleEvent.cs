@@ -2,6 +2,7 @@ using System;
 using System.Collections.Generic;
 using System.Reflection;
 using System.Reflection.Emit;
+using NETHostVarEnum = System.Runtime.InteropServices.VarEnum;
 
 namespace ex
 {

@@ -10,6 +10,7 @@ using System.Drawing;
 using System.ComponentModel;
 using System.Reflection;
 using System.Runtime.InteropServices;
+using NETHostVarEnum = System.Runtime.InteropServices.VarEnum;
 namespace ex
 {
     #region "ObjectTemplate"

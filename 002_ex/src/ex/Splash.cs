@@ -5,6 +5,7 @@ namespace ex {
   internal enum HResultCode : uint {
     E_POINTER = 0x80004003u,
     E_FAIL = 0x80004005u,
+    EX_FIND_ERROR = E_FAIL,
     DISP_E_UNKNOWNNAME = 0x80020006u,
   }
 }

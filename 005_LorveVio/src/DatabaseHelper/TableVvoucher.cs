@@ -3,7 +3,6 @@ using Microsoft.VisualBasic;
 using Microsoft.Data.SqlClient;
 using LorveVio.CustomFunction;
 using LorveVio.Model;
-using LorveVio.ViewModel;
 
 namespace LorveVio.DatabaseHelper
 {

@@ -462,6 +462,7 @@ namespace selrebex.EXCONTEXTMENULib
 
 	#endregion
 }
+#if EX_STANDALONE
 namespace ex {
 	#region HResultCode
 	/// <summary>
@@ -477,3 +478,4 @@ namespace ex {
 	}
 	#endregion
 }
+#endif

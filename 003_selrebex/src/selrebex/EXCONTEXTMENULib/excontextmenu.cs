@@ -950,9 +950,9 @@ namespace selrebex.EXCONTEXTMENULib
 			get
 			{
 				// Checked checkboxes are asked for with both flags, while GetUnchecked passes only
-				// exCheckbox, so the engine tells the two states apart by whether exChecked is
-				// present.
-				return get_Get((MenuItemTypeEnum)(MenuItemTypeEnum.exCheckbox | MenuItemTypeEnum.exChecked));
+				// exCheckBoxMenuItem, so the engine tells the two states apart by whether
+				// exCheckedMenuItem is present.
+				return get_Get((MenuItemTypeEnum)(MenuItemTypeEnum.exCheckBoxMenuItem | MenuItemTypeEnum.exCheckedMenuItem));
 			}
 		}
 
@@ -964,7 +964,7 @@ namespace selrebex.EXCONTEXTMENULib
 		{
 			get
 			{
-				return get_Get(MenuItemTypeEnum.exCheckbox);
+				return get_Get(MenuItemTypeEnum.exCheckBoxMenuItem);
 			}
 		}
 		/// <summary>
