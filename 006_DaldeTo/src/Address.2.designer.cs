@@ -137,16 +137,16 @@ namespace DaldeTo
             TxtIncome.BeginInit();
             TabPage4.SuspendLayout();
             TabPage3.SuspendLayout();
-            WebView21.BeginInit();
+            ((System.ComponentModel.ISupportInitialize)WebView21).BeginInit();
             TabPage5.SuspendLayout();
-            WebView22.BeginInit();
+            ((System.ComponentModel.ISupportInitialize)WebView22).BeginInit();
             TabPage6.SuspendLayout();
-            PictureBoxVoter.BeginInit();
-            PictureBoxPancard.BeginInit();
-            PictureBoxAaadhar.BeginInit();
-            ImgPerson.BeginInit();
-            ImgSignature.BeginInit();
-            ImgProof.BeginInit();
+            ((System.ComponentModel.ISupportInitialize)PictureBoxVoter).BeginInit();
+            ((System.ComponentModel.ISupportInitialize)PictureBoxPancard).BeginInit();
+            ((System.ComponentModel.ISupportInitialize)PictureBoxAaadhar).BeginInit();
+            ((System.ComponentModel.ISupportInitialize)ImgPerson).BeginInit();
+            ((System.ComponentModel.ISupportInitialize)ImgSignature).BeginInit();
+            ((System.ComponentModel.ISupportInitialize)ImgProof).BeginInit();
             SuspendLayout();
             // 
             // TxtUniqueid
@@ -285,7 +285,7 @@ namespace DaldeTo
             TxtMail.Name = "TxtMail";
             TxtMail.Size = new System.Drawing.Size(264, 22);
             TxtMail.TabIndex = 13;
-            TxtMail.Tag = "zipcode";
+            TxtMail.Tag = "mail";
             // 
             // Label50
             // 
@@ -1583,16 +1583,16 @@ namespace DaldeTo
             TabPage4.ResumeLayout(false);
             TabPage4.PerformLayout();
             TabPage3.ResumeLayout(false);
-            WebView21.EndInit();
+            ((System.ComponentModel.ISupportInitialize)WebView21).EndInit();
             TabPage5.ResumeLayout(false);
-            WebView22.EndInit();
+            ((System.ComponentModel.ISupportInitialize)WebView22).EndInit();
             TabPage6.ResumeLayout(false);
-            PictureBoxVoter.EndInit();
-            PictureBoxPancard.EndInit();
-            PictureBoxAaadhar.EndInit();
-            ImgPerson.EndInit();
-            ImgSignature.EndInit();
-            ImgProof.EndInit();
+            ((System.ComponentModel.ISupportInitialize)PictureBoxVoter).EndInit();
+            ((System.ComponentModel.ISupportInitialize)PictureBoxPancard).EndInit();
+            ((System.ComponentModel.ISupportInitialize)PictureBoxAaadhar).EndInit();
+            ((System.ComponentModel.ISupportInitialize)ImgPerson).EndInit();
+            ((System.ComponentModel.ISupportInitialize)ImgSignature).EndInit();
+            ((System.ComponentModel.ISupportInitialize)ImgProof).EndInit();
             ResumeLayout(false);
             PerformLayout();
         }

@@ -39,7 +39,15 @@ public partial class FinanceMain : Form
 		IconPictureBox2.Click += IconPictureBox2_Click;
 		CheckBox1.CheckedChanged += CheckBox1_CheckedChanged_1;
 		CheckBox2.CheckedChanged += CheckBox2_CheckedChanged;
+		LedgerToolStripMenuItem.Click += LedgerToolStripMenuItem_Click;
+		HPCreatToolStripMenuItem.Click += HPCreatToolStripMenuItem_Click;
 	}
+
+	/// <summary>Masters > Address: a new address card.</summary>
+	private void LedgerToolStripMenuItem_Click(object sender, EventArgs e) => new Address("").Show();
+
+	/// <summary>Masters > HP Creation: a new hire-purchase account.</summary>
+	private void HPCreatToolStripMenuItem_Click(object sender, EventArgs e) => new HpCreate("").Show();
 
 	/// <summary>Opens the due report of the accounts in a recovery bar's dues bucket.</summary>
 	private void ShowDuesBucket(string duesFilter)

@@ -10,6 +10,31 @@ namespace DaldeTo
 {
     public partial class HpAccount : Form
     {
+        /// <summary>
+        /// Shows the account acno: its six grids in their places, its customer data set and the
+        /// information grid drawn from it.
+        /// </summary>
+        public HpAccount(string acno)
+        {
+            InitializeComponent();
+            Exgrid1 = new exgrid { Dock = DockStyle.Fill };
+            Panel10.Controls.Add(Exgrid1);
+            ExgridTask = new exgrid { Dock = DockStyle.Fill };
+            Panel7.Controls.Add(ExgridTask);
+            ExgridUserDefine = new exgrid { Dock = DockStyle.Fill };
+            Panel8.Controls.Add(ExgridUserDefine);
+            ExgridOtherVehicle = new exgrid { Dock = DockStyle.Fill };
+            TabPage5.Controls.Add(ExgridOtherVehicle);
+            ExgridInfo = new exgrid { Dock = DockStyle.Fill };
+            Panel14.Controls.Add(ExgridInfo);
+            ExgridIrr = new exgrid { Dock = DockStyle.Fill };
+            PanelIrr.Controls.Add(ExgridIrr);
+            LblAcno.Text = acno;
+            FinanceCal = new LorveVio.CustomFunction.FinanceFunction { Acno = acno };
+            FinanceCal.FillCustomerDataset();
+            ExgridInfoLoad();
+        }
+
         public void ExgridInfoLoad()
         {
             exgrid exgrid = ExgridInfo;

@@ -369,7 +369,6 @@ namespace DaldeTo
             TxtContract.Location = new Point(0, 48);
             TxtContract.Margin = new Padding(0);
             TxtContract.Name = "TxtContract";
-            TxtContract.PlaceholderText = "Contract No.";
             TxtContract.Size = new Size(207, 23);
             TxtContract.TabIndex = 10;
             TxtContract.TabStop = false;

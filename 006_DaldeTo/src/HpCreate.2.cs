@@ -420,5 +420,231 @@ namespace DaldeTo
             financeFunction.SaveAllEmiinAc();
             ProjectFunction.AlertMessage("Account Voucher Saved", "SyletorQ", 0);
         }
+
+        /// <summary>
+        /// Opens the account acno for editing, or a new account when acno is "". The payment grids
+        /// sit in their panels; the lookups come from the sub groups, the cash and bank ledgers and
+        /// the dealers; the rights are those of the signed-in user on this screen.
+        /// </summary>
+        public HpCreate(string acno)
+        {
+            InitializeComponent();
+            ExgridDP = new selrebex.EXGRIDLib.exgrid { Dock = DockStyle.Fill };
+            PanelDP.Controls.Add(ExgridDP);
+            ExgridLP = new selrebex.EXGRIDLib.exgrid { Dock = DockStyle.Fill };
+            PanelLP.Controls.Add(ExgridLP);
+            ExgridVS = new selrebex.EXGRIDLib.exgrid { Dock = DockStyle.Fill };
+            PanelVS.Controls.Add(ExgridVS);
+            BtnSave.Click += BtnSave_Click;
+            TxtFixInt.ValueChanged += TxtFixInt_ValueChanged;
+            TxtFinance.ValueChanged += TxtFixInt_ValueChanged;
+            TxtMonth.ValueChanged += TxtFixInt_ValueChanged;
+            DtpAgdt.ValueChanged += DtpAgdt_ValueChanged;
+            TxtAname.Leave += TxtAname_Leave;
+            TxtVehicle.KeyDown += TxtVehicle_KeyDown;
+            foreach (TextBox person in new[] { TxtHirer, TxtG1, TxtG2, TxtG3, TxtDriver })
+                person.KeyDown += (s, e) => TxtHirer_KeyDown((TextBox)s, e);
+
+            UserRole1 = DbConnectSqlClient.GetUserRole(DataAccess.USERID, "HpCreate");
+            DtGroup = DbConnectSqlClient.Getrecord("SELECT id, sname FROM sgroup WHERE fgroup = 17 ORDER BY sname");
+            ExCmbGroup.DisplayMember = "sname";
+            ExCmbGroup.ValueMember = "id";
+            ExCmbGroup.DataSource = DtGroup;
+            // Cash-in-hand, bank, bank OCC and bank OD ledgers take the payments.
+            DtMode = DbConnectSqlClient.Getrecord("SELECT id, aname FROM account WHERE fgroup IN (1, 4, 25, 26) ORDER BY aname");
+            foreach (ComboBox mode in new[] { CmbMode, CmdModeDP, CmdModeVA })
+            {
+                mode.DisplayMember = "aname";
+                mode.ValueMember = "id";
+                mode.DataSource = new DataView(DtMode);
+            }
+            CmbDealer.DisplayMember = "shop";
+            CmbDealer.ValueMember = "id";
+            CmbDealer.DataSource = DbConnectSqlClient.Getrecord("SELECT id, shop FROM dealer ORDER BY shop");
+            Cmbmethod.SelectedIndex = 0;
+            CmbDC.SelectedIndex = 0;
+            CmbPaymentType.SelectedIndex = 0;
+            TxtCCode.Text = DataAccess.Companycode;
+            TxtCCode.Tag = DataAccess.Companyid;
+            if (!string.IsNullOrEmpty(acno))
+                LoadAccount(acno);
+        }
+
+        /// <summary>
+        /// Shows the saved account in the controls, from the vaccount and account columns that
+        /// BtnSave_Click writes, so that saving it again updates what is shown. Its payments stay
+        /// as they are: they are saved on their own (BtnSavePayment), not with the account.
+        /// </summary>
+        private void LoadAccount(string acno)
+        {
+            var table = new DataTable();
+            using (var con = new SqlConnection(DataAccess.ConnectionString))
+            using (var cmd = new SqlCommand(@"SELECT vaccount.*, account.company, account.opening, account.dc, account.sgroup, account.UMRN, account.BACNAME,
+                    account.BIFSC, account.BACNO, account.BREFID, company.ccode, vehicle.vehicle_no, o.aname AS ownername, h.aname AS hirername,
+                    g1.aname AS g1name, g2.aname AS g2name, g3.aname AS g3name, d.aname AS drivername
+                FROM vaccount LEFT JOIN account ON account.id = vaccount.id LEFT JOIN company ON company.id = account.company
+                LEFT JOIN vehicle ON vehicle.id = vaccount.vehicle LEFT JOIN address o ON o.id = vehicle.owner
+                LEFT JOIN address h ON h.id = vaccount.baddress LEFT JOIN address g1 ON g1.id = vaccount.gurantor
+                LEFT JOIN address g2 ON g2.id = vaccount.gurantor2 LEFT JOIN address g3 ON g3.id = vaccount.gurantor3
+                LEFT JOIN address d ON d.id = vaccount.driver WHERE vaccount.id = @id", con))
+            {
+                cmd.Parameters.AddWithValue("@id", acno);
+                con.Open();
+                table.Load(cmd.ExecuteReader());
+            }
+
+            foreach (DataRow row in table.Rows)
+            {
+                string Str(string column) => row[column].ToString();
+                decimal Num(string column) => Conversions.ToDecimal(Conversion.Val(row[column].ToString()));
+                bool Flag(string column) => row[column] != DBNull.Value && Convert.ToBoolean(row[column]);
+
+                TxtID.Text = Str("id");
+                TxtAname.Text = Str("vname");
+                TxtVehicle.Tag = Str("vehicle");
+                TxtVehicle.Text = Str("vehicle_no");
+                TxtOwner.Text = Str("ownername");
+                TxtHirer.Tag = Str("baddress");
+                TxtHirer.Text = Str("hirername");
+                TxtG1.Tag = Str("gurantor");
+                TxtG1.Text = Str("g1name");
+                TxtG2.Tag = Str("gurantor2");
+                TxtG2.Text = Str("g2name");
+                TxtG3.Tag = Str("gurantor3");
+                TxtG3.Text = Str("g3name");
+                TxtDriver.Tag = Str("driver");
+                TxtDriver.Text = Str("drivername");
+                CmbDealer.SelectedValue = Str("dealer");
+                // The agreement date first: its handler may move the commencement date.
+                if (row["agdate"] != DBNull.Value)
+                    DtpAgdt.Value = Conversions.ToDate(row["agdate"]);
+                if (row["commance"] != DBNull.Value)
+                    DtpCommance.Value = Conversions.ToDate(row["commance"]);
+                if (row["hpadt"] != DBNull.Value)
+                    DtpVDate.Value = Conversions.ToDate(row["hpadt"]);
+                Cmbmethod.SelectedIndex = Conversions.ToInteger(Num("method"));
+                TxtFinance.Value = Num("finance");
+                TxtFixInt.Value = Num("fixint");
+                TxtDimInt.Value = Num("dimint");
+                TxtDueint.Value = Num("dueint");
+                TxtHLint.Value = Num("hlint");
+                TxtHpc.Value = Num("hpc");
+                TxtInsurance.Value = Num("insurance");
+                TxtTotal.Value = TxtFinance.Value + TxtHpc.Value + TxtInsurance.Value;
+                TxtEmi1.Value = Num("ins1");
+                TxtEmi2.Value = Num("ins2");
+                TxtEmi3.Value = Num("ins3");
+                TxtEmiM1.Value = Num("month1");
+                TxtEmiM2.Value = Num("month2");
+                TxtEmiM3.Value = Num("month3");
+                TxtEMI.Value = TxtEmi1.Value;
+                TxtMonth.Value = TxtEmiM1.Value + TxtEmiM2.Value + TxtEmiM3.Value;
+                TxtRemark.Text = Str("remark");
+                Txtcontract.Text = Str("contract");
+                Txtfoliono.Text = Str("foliono");
+                ChkInsurance.Checked = Flag("tic");
+                ChkTransfer.Checked = Flag("transfer");
+                CmbMode.SelectedValue = Str("mode");
+                TxtCheques.Text = Str("cheques");
+                TxtCdeposit.Value = Num("cdeposit");
+                TxtCNote.Text = Str("cnote");
+                TxtSkipMnt.Value = Num("skipmnt");
+                TxtStime.Value = Num("stime");
+                TxtRspEmi.Value = Num("RspEmi");
+                TxtTotalSecurity.Value = Num("RspSecu");
+                TxtTotalDocument.Value = Num("RspDoc");
+                Status = Conversions.ToInteger(Num("status"));
+                TxtCCode.Tag = Conversions.ToInteger(Num("company"));
+                TxtCCode.Text = Str("ccode");
+                TxtOpening.Value = Num("opening");
+                CmbDC.SelectedIndex = Flag("dc") ? 1 : 0;
+                if (row["sgroup"] != DBNull.Value)
+                    ExCmbGroup.SelectedValue = Conversions.ToInteger(row["sgroup"]);
+                TxtBankUMRN.Text = Str("UMRN");
+                TxtBankname.Text = Str("BACNAME");
+                TxtBankIFSC.Text = Str("BIFSC");
+                TxtBankAcno.Text = Str("BACNO");
+                TxtBankRef.Text = Str("BREFID");
+                LblUser.Text = "User : " + Str("userid");
+                LblEdited.Text = "Edited : " + Str("edate");
+                BtnSavePayment.Visible = true;
+                PhotoUpdate();
+            }
+        }
+
+        /// <summary>
+        /// Marks an account name that another account of the company already has: the agreement
+        /// date is added to the name and Label58 tells of it, which keeps BtnSave_Click from saving
+        /// until the name is free.
+        /// </summary>
+        private void TxtAname_Leave(object sender, EventArgs e)
+        {
+            int count;
+            using (var con = new SqlConnection(DataAccess.ConnectionString))
+            using (var cmd = new SqlCommand("SELECT COUNT(*) FROM account WHERE aname = @name AND id <> @id AND ISNULL(company, 0) = @cmpid", con))
+            {
+                cmd.Parameters.AddWithValue("@name", TxtAname.Text);
+                cmd.Parameters.AddWithValue("@id", TxtID.Text);
+                cmd.Parameters.AddWithValue("@cmpid", Conversions.ToInteger(TxtCCode.Tag));
+                con.Open();
+                count = Conversions.ToInteger(cmd.ExecuteScalar());
+            }
+
+            if (count > 0)
+            {
+                TxtAname.Text = TxtAname.Text + " DT(" + DtpAgdt.Text + ")";
+                Label58.Text = "* This Same Name Account Already Exist";
+                TxtAname.Focus();
+            }
+            else
+            {
+                Label58.Text = "*";
+            }
+        }
+
+        /// <summary>
+        /// Works out the instalment figures from the finance, the charges and the months: the total,
+        /// the EMI as the single instalment tier over all the months, and the IRR of that schedule.
+        /// </summary>
+        private void Calculation()
+        {
+            int months = Conversions.ToInteger(TxtMonth.Value);
+            decimal[] figures = InstalmentFigures(Cmbmethod.SelectedIndex, TxtFinance.Value, TxtHpc.Value, TxtInsurance.Value, TxtDimInt.Value, months);
+            TxtTotal.Value = figures[0];
+            TxtEMI.Value = figures[1];
+            TxtEmi1.Value = figures[1];
+            TxtEmiM1.Value = months;
+            TxtEmi2.Value = 0m;
+            TxtEmiM2.Value = 0m;
+            TxtEmi3.Value = 0m;
+            TxtEmiM3.Value = 0m;
+            if (months > 0 && TxtFinance.Value > 0m)
+            {
+                double[] flows = new double[months + 1];
+                flows[0] = -(double)TxtFinance.Value;
+                for (int i = 1; i <= months; i++)
+                    flows[i] = (double)figures[1];
+                LblIRR.Text = "IRR : " + FinanceCalculation.IrrCalculate(flows).ToString("0.00") + " %";
+            }
+        }
+
+        /// <summary>
+        /// The total to repay and the EMI of a loan. The diminishing method (1) with a rate takes
+        /// EmiCalculator's EMI on the finance and insurance and repays it every month; the other
+        /// methods repay finance, HP charges and insurance in equal instalments. The EMI is rounded
+        /// up to whole units, so the instalments cover the total; no months give no EMI.
+        /// </summary>
+        internal static decimal[] InstalmentFigures(int method, decimal finance, decimal hpc, decimal insurance, decimal dimRate, int months)
+        {
+            if (months <= 0)
+                return new[] { finance + hpc + insurance, 0m };
+            if (method == 1 && dimRate > 0m)
+            {
+                decimal emi = Math.Ceiling(Conversions.ToDecimal(FinanceCalculation.EmiCalculator(finance + insurance, dimRate, months)));
+                return new[] { emi * months, emi };
+            }
+            decimal total = finance + hpc + insurance;
+            return new[] { total, Math.Ceiling(total / months) };
+        }
     }
 }

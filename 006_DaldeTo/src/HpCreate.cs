@@ -1,7 +1,7 @@
-using DbConnectSqlClient;
+using static DaldeTo.DbConnectSqlClient;
 using selrebex.EXGRIDLib;
 using selrebex.EXPIVOTLib;
-using FinanceCalculation;
+using static DaldeTo.FinanceCalculation;
 using FontAwesome.Sharp;
 using Microsoft.VisualBasic;
 using Microsoft.VisualBasic.CompilerServices;
@@ -34,476 +34,476 @@ namespace DaldeTo
     /// </summary>
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("CmbDC")]
-    private ComboBox _CmbDC;
+    private ComboBox CmbDC;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label17")]
-    private Label _Label17;
+    private Label Label17;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label16")]
-    private Label _Label16;
+    private Label Label16;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("LblEdited")]
-    private Label _LblEdited;
+    private Label LblEdited;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("LblUser")]
-    private Label _LblUser;
+    private Label LblUser;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("ChkShowAc")]
-    private CheckBox _ChkShowAc;
+    private CheckBox ChkShowAc;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label34")]
-    private Label _Label34;
+    private Label Label34;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("BtnDelete")]
-    private Button _BtnDelete;
+    private Button BtnDelete;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("BtnSave")]
-    private Button _BtnSave;
+    private Button BtnSave;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("GroupBox1")]
-    private GroupBox _GroupBox1;
+    private GroupBox GroupBox1;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label5")]
-    private Label _Label5;
+    private Label Label5;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label3")]
-    private Label _Label3;
+    private Label Label3;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Txtcontract")]
-    private TextBox _Txtcontract;
+    private TextBox Txtcontract;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label1")]
-    private Label _Label1;
+    private Label Label1;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Txtfoliono")]
-    private TextBox _Txtfoliono;
+    private TextBox Txtfoliono;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label4")]
-    private Label _Label4;
+    private Label Label4;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TabControl1")]
-    private TabControl _TabControl1;
+    private TabControl TabControl1;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TabPage1")]
-    private TabPage _TabPage1;
+    private TabPage TabPage1;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label61")]
-    private Label _Label61;
+    private Label Label61;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label60")]
-    private Label _Label60;
+    private Label Label60;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("ChkInsurance")]
-    private CheckBox _ChkInsurance;
+    private CheckBox ChkInsurance;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("ChkTransfer")]
-    private CheckBox _ChkTransfer;
+    private CheckBox ChkTransfer;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label33")]
-    private Label _Label33;
+    private Label Label33;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label32")]
-    private Label _Label32;
+    private Label Label32;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label31")]
-    private Label _Label31;
+    private Label Label31;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label30")]
-    private Label _Label30;
+    private Label Label30;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label29")]
-    private Label _Label29;
+    private Label Label29;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("LblDInt")]
-    private Label _LblDInt;
+    private Label LblDInt;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label26")]
-    private Label _Label26;
+    private Label Label26;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label28")]
-    private Label _Label28;
+    private Label Label28;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TabPage3")]
-    private TabPage _TabPage3;
+    private TabPage TabPage3;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("GroupBox2")]
-    private GroupBox _GroupBox2;
+    private GroupBox GroupBox2;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label38")]
-    private Label _Label38;
+    private Label Label38;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label39")]
-    private Label _Label39;
+    private Label Label39;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label40")]
-    private Label _Label40;
+    private Label Label40;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TabPage5")]
-    private TabPage _TabPage5;
+    private TabPage TabPage5;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("GroupBox4")]
-    private GroupBox _GroupBox4;
+    private GroupBox GroupBox4;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtCheques")]
-    private TextBox _TxtCheques;
+    private TextBox TxtCheques;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label49")]
-    private Label _Label49;
+    private Label Label49;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtCNote")]
-    private TextBox _TxtCNote;
+    private TextBox TxtCNote;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label51")]
-    private Label _Label51;
+    private Label Label51;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label50")]
-    private Label _Label50;
+    private Label Label50;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtOpening")]
-    private NumericUpDown _TxtOpening;
+    private NumericUpDown TxtOpening;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtDueint")]
-    private NumericUpDown _TxtDueint;
+    private NumericUpDown TxtDueint;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtHLint")]
-    private NumericUpDown _TxtHLint;
+    private NumericUpDown TxtHLint;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtEMI")]
-    private NumericUpDown _TxtEMI;
+    private NumericUpDown TxtEMI;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtTotal")]
-    private NumericUpDown _TxtTotal;
+    private NumericUpDown TxtTotal;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtInsurance")]
-    private NumericUpDown _TxtInsurance;
+    private NumericUpDown TxtInsurance;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtHpc")]
-    private NumericUpDown _TxtHpc;
+    private NumericUpDown TxtHpc;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtMonth")]
-    private NumericUpDown _TxtMonth;
+    private NumericUpDown TxtMonth;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtDimInt")]
-    private NumericUpDown _TxtDimInt;
+    private NumericUpDown TxtDimInt;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtFixInt")]
-    private NumericUpDown _TxtFixInt;
+    private NumericUpDown TxtFixInt;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("ExCmbGroup")]
-    private ComboBox _ExCmbGroup;
+    private ComboBox ExCmbGroup;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtFinance")]
-    private NumericUpDown _TxtFinance;
+    private NumericUpDown TxtFinance;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtSkipMnt")]
-    private NumericUpDown _TxtSkipMnt;
+    private NumericUpDown TxtSkipMnt;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtEmi3")]
-    private NumericUpDown _TxtEmi3;
+    private NumericUpDown TxtEmi3;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtEmi2")]
-    private NumericUpDown _TxtEmi2;
+    private NumericUpDown TxtEmi2;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtEmi1")]
-    private NumericUpDown _TxtEmi1;
+    private NumericUpDown TxtEmi1;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtEmiM3")]
-    private NumericUpDown _TxtEmiM3;
+    private NumericUpDown TxtEmiM3;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtEmiM2")]
-    private NumericUpDown _TxtEmiM2;
+    private NumericUpDown TxtEmiM2;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtEmiM1")]
-    private NumericUpDown _TxtEmiM1;
+    private NumericUpDown TxtEmiM1;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtStime")]
-    private NumericUpDown _TxtStime;
+    private NumericUpDown TxtStime;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtCdeposit")]
-    private NumericUpDown _TxtCdeposit;
+    private NumericUpDown TxtCdeposit;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label35")]
-    private Label _Label35;
+    private Label Label35;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("DataGridView1")]
-    private DataGridView _DataGridView1;
+    private DataGridView DataGridView1;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TabPage2")]
-    private TabPage _TabPage2;
+    private TabPage TabPage2;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtAmtPaid")]
-    private NumericUpDown _TxtAmtPaid;
+    private NumericUpDown TxtAmtPaid;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtAmtRecd")]
-    private NumericUpDown _TxtAmtRecd;
+    private NumericUpDown TxtAmtRecd;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("CmbMode")]
-    private ComboBox _CmbMode;
+    private ComboBox CmbMode;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtVchIDLP")]
-    private TextBox _TxtVchIDLP;
+    private TextBox TxtVchIDLP;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtTotalPayment")]
-    private NumericUpDown _TxtTotalPayment;
+    private NumericUpDown TxtTotalPayment;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label63")]
-    private Label _Label63;
+    private Label Label63;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label41")]
-    private Label _Label41;
+    private Label Label41;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtRspEmi")]
-    private NumericUpDown _TxtRspEmi;
+    private NumericUpDown TxtRspEmi;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label44")]
-    private Label _Label44;
+    private Label Label44;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtDocNotes")]
-    private TextBox _TxtDocNotes;
+    private TextBox TxtDocNotes;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("GroupBox6")]
-    private GroupBox _GroupBox6;
+    private GroupBox GroupBox6;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtBankAcno")]
-    private TextBox _TxtBankAcno;
+    private TextBox TxtBankAcno;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtBankIFSC")]
-    private TextBox _TxtBankIFSC;
+    private TextBox TxtBankIFSC;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtBankname")]
-    private TextBox _TxtBankname;
+    private TextBox TxtBankname;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtBankUMRN")]
-    private TextBox _TxtBankUMRN;
+    private TextBox TxtBankUMRN;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtBankRef")]
-    private TextBox _TxtBankRef;
+    private TextBox TxtBankRef;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Button3")]
-    private Button _Button3;
+    private Button Button3;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("GroupBox7")]
-    private GroupBox _GroupBox7;
+    private GroupBox GroupBox7;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("PanelDP")]
-    private Panel _PanelDP;
+    private Panel PanelDP;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("DtpVDate")]
-    private DateTimePicker _DtpVDate;
+    private DateTimePicker DtpVDate;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("GroupBox8")]
-    private GroupBox _GroupBox8;
+    private GroupBox GroupBox8;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("PanelLP")]
-    private Panel _PanelLP;
+    private Panel PanelLP;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("BtnAddDP")]
-    private IconButton _BtnAddDP;
+    private IconButton BtnAddDP;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("BtnAddLP")]
-    private IconButton _BtnAddLP;
+    private IconButton BtnAddLP;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("BtnAddVA")]
-    private IconButton _BtnAddVA;
+    private IconButton BtnAddVA;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("GroupBox9")]
-    private GroupBox _GroupBox9;
+    private GroupBox GroupBox9;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("PanelVS")]
-    private Panel _PanelVS;
+    private Panel PanelVS;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("GroupBox10")]
-    private GroupBox _GroupBox10;
+    private GroupBox GroupBox10;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtID")]
-    private TextBox _TxtID;
+    private TextBox TxtID;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label10")]
-    private Label _Label10;
+    private Label Label10;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label11")]
-    private Label _Label11;
+    private Label Label11;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label9")]
-    private Label _Label9;
+    private Label Label9;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("CmbDealer")]
-    private ComboBox _CmbDealer;
+    private ComboBox CmbDealer;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label8")]
-    private Label _Label8;
+    private Label Label8;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label12")]
-    private Label _Label12;
+    private Label Label12;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label7")]
-    private Label _Label7;
+    private Label Label7;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label13")]
-    private Label _Label13;
+    private Label Label13;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label53")]
-    private Label _Label53;
+    private Label Label53;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Button8")]
-    private Button _Button8;
+    private Button Button8;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("ChkAdvEmi")]
-    private CheckBox _ChkAdvEmi;
+    private CheckBox ChkAdvEmi;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label14")]
-    private Label _Label14;
+    private Label Label14;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label6")]
-    private Label _Label6;
+    private Label Label6;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtAname")]
-    private TextBox _TxtAname;
+    private TextBox TxtAname;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("LblDealer")]
-    private Label _LblDealer;
+    private Label LblDealer;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label37")]
-    private Label _Label37;
+    private Label Label37;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label2")]
-    private Label _Label2;
+    private Label Label2;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtCCode")]
-    private TextBox _TxtCCode;
+    private TextBox TxtCCode;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Button7")]
-    private Button _Button7;
+    private Button Button7;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("DtpCommance")]
-    private DateTimePicker _DtpCommance;
+    private DateTimePicker DtpCommance;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("IconPictureBox1")]
-    private IconPictureBox _IconPictureBox1;
+    private IconPictureBox IconPictureBox1;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtOwner")]
-    private TextBox _TxtOwner;
+    private TextBox TxtOwner;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("DtpAgdt")]
-    private DateTimePicker _DtpAgdt;
+    private DateTimePicker DtpAgdt;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Cmbmethod")]
-    private ComboBox _Cmbmethod;
+    private ComboBox Cmbmethod;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label59")]
-    private Label _Label59;
+    private Label Label59;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Button6")]
-    private Button _Button6;
+    private Button Button6;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtRemark")]
-    private TextBox _TxtRemark;
+    private TextBox TxtRemark;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("IconPictureBox2")]
-    private IconPictureBox _IconPictureBox2;
+    private IconPictureBox IconPictureBox2;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Button2")]
-    private Button _Button2;
+    private Button Button2;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label18")]
-    private Label _Label18;
+    private Label Label18;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtVehicle")]
-    private TextBox _TxtVehicle;
+    private TextBox TxtVehicle;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtG2")]
-    private TextBox _TxtG2;
+    private TextBox TxtG2;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label58")]
-    private Label _Label58;
+    private Label Label58;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Button5")]
-    private Button _Button5;
+    private Button Button5;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtDriver")]
-    private TextBox _TxtDriver;
+    private TextBox TxtDriver;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtG1")]
-    private TextBox _TxtG1;
+    private TextBox TxtG1;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Button1")]
-    private Button _Button1;
+    private Button Button1;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Button4")]
-    private Button _Button4;
+    private Button Button4;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtHirer")]
-    private TextBox _TxtHirer;
+    private TextBox TxtHirer;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtG3")]
-    private TextBox _TxtG3;
+    private TextBox TxtG3;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label54")]
-    private Label _Label54;
+    private Label Label54;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtNoteDP")]
-    private TextBox _TxtNoteDP;
+    private TextBox TxtNoteDP;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("CmdModeDP")]
-    private ComboBox _CmdModeDP;
+    private ComboBox CmdModeDP;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("DtpDateDP")]
-    private DateTimePicker _DtpDateDP;
+    private DateTimePicker DtpDateDP;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtNoteVA")]
-    private TextBox _TxtNoteVA;
+    private TextBox TxtNoteVA;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("CmdModeVA")]
-    private ComboBox _CmdModeVA;
+    private ComboBox CmdModeVA;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("DtpDateVA")]
-    private DateTimePicker _DtpDateVA;
+    private DateTimePicker DtpDateVA;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtAmtVA")]
-    private NumericUpDown _TxtAmtVA;
+    private NumericUpDown TxtAmtVA;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtVchidDP")]
-    private TextBox _TxtVchidDP;
+    private TextBox TxtVchidDP;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtVchidVA")]
-    private TextBox _TxtVchidVA;
+    private TextBox TxtVchidVA;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("CmbPaymentType")]
-    private ComboBox _CmbPaymentType;
+    private ComboBox CmbPaymentType;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label42")]
-    private Label _Label42;
+    private Label Label42;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label43")]
-    private Label _Label43;
+    private Label Label43;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtTotalSecurity")]
-    private NumericUpDown _TxtTotalSecurity;
+    private NumericUpDown TxtTotalSecurity;
     /// <summary>
     /// Total for documents, kept as a separate control from the security total above. Each total
     /// can be shown or saved on its own.
     /// </summary>
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtTotalDocument")]
-    private NumericUpDown _TxtTotalDocument;
+    private NumericUpDown TxtTotalDocument;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("BtnSavePayment")]
-    private Button _BtnSavePayment;
+    private Button BtnSavePayment;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("LblIRR")]
-    private Label _LblIRR;
+    private Label LblIRR;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtTotalFinance")]
-    private NumericUpDown _TxtTotalFinance;
+    private NumericUpDown TxtTotalFinance;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label15")]
-    private Label _Label15;
+    private Label Label15;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("ChkApproved")]
-    private CheckBox _ChkApproved;
+    private CheckBox ChkApproved;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label19")]
-    private Label _Label19;
+    private Label Label19;
     /// <summary>
     /// Disbursement amount, held in a NumericUpDown. Its Minimum, Maximum and DecimalPlaces limit
     /// what the user can enter. A value assigned from code outside that range throws
@@ -511,22 +511,22 @@ namespace DaldeTo
     /// </summary>
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("TxtDisbusment")]
-    private NumericUpDown _TxtDisbusment;
+    private NumericUpDown TxtDisbusment;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label24")]
-    private Label _Label24;
+    private Label Label24;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label23")]
-    private Label _Label23;
+    private Label Label23;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label22")]
-    private Label _Label22;
+    private Label Label22;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label21")]
-    private Label _Label21;
+    private Label Label21;
     [DebuggerBrowsable(DebuggerBrowsableState.Never)]
     [AccessedThroughProperty("Label20")]
-    private Label _Label20;
+    private Label Label20;
     /// <summary>
     /// Group lookup data for the form. It is null until loaded, so code that reads it before
     /// loading must allow for null.
