@@ -61,7 +61,7 @@ namespace DaldeTo
 			BlockOD BIT,
 			BlockVAS BIT);
 		
-			INSERT INTO COMPANY (company,dtfrom,dtto,ccode,autohpa,CDefault,blockod,blockvas) VALUES('DEMO COMPANY',GETDATE(),GETDATE(),'DEMO',1,1,0,0 )";
+			INSERT INTO COMPANY (company,dtfrom,dtto,ccode,autohpa,CDefault,blockod,blockvas,ELastYear) VALUES('DEMO COMPANY',GETDATE(),GETDATE(),'DEMO',1,1,0,0,0 )";
                 DbConnectSqlClient.ExecuteQuery(FormQuery, "Company Table Created");
             }
 
