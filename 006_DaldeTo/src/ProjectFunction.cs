@@ -26,7 +26,7 @@ namespace DaldeTo
         /// </summary>
         public static void AddPanel(ATaskModel task, ref FlowLayoutPanel flowPanel, int width, int kind)
         {
-            var panel = new Panel { Width = width, Height = 60, BorderStyle = BorderStyle.FixedSingle, Tag = task.Id, BackColor = kind == 0 ? Color.LightYellow : Color.White };
+            var panel = new Panel { Width = width, Height = 60, BorderStyle = BorderStyle.FixedSingle, Tag = task.Id, BackColor = kind == 0 ? Color.LightYellow : Color.White, ForeColor = Color.Black };
             panel.Controls.Add(new Label { Text = task.SubTitle, Dock = DockStyle.Fill, Name = "SubTitle" });
             if (kind != 0)
                 panel.Controls.Add(new Label { Text = task.Count.ToString(), Dock = DockStyle.Right, Width = 50, Name = "Count", Font = new Font(FontFamily.GenericSansSerif, 14f, FontStyle.Bold) });
