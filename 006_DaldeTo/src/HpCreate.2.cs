@@ -477,23 +477,7 @@ namespace DaldeTo
         /// </summary>
         private void LoadAccount(string acno)
         {
-            var table = new DataTable();
-            using (var con = new SqlConnection(DataAccess.ConnectionString))
-            using (var cmd = new SqlCommand(@"SELECT vaccount.*, account.company, account.opening, account.dc, account.sgroup, account.UMRN, account.BACNAME,
-                    account.BIFSC, account.BACNO, account.BREFID, company.ccode, vehicle.vehicle_no, o.aname AS ownername, h.aname AS hirername,
-                    g1.aname AS g1name, g2.aname AS g2name, g3.aname AS g3name, d.aname AS drivername
-                FROM vaccount LEFT JOIN account ON account.id = vaccount.id LEFT JOIN company ON company.id = account.company
-                LEFT JOIN vehicle ON vehicle.id = vaccount.vehicle LEFT JOIN address o ON o.id = vehicle.owner
-                LEFT JOIN address h ON h.id = vaccount.baddress LEFT JOIN address g1 ON g1.id = vaccount.gurantor
-                LEFT JOIN address g2 ON g2.id = vaccount.gurantor2 LEFT JOIN address g3 ON g3.id = vaccount.gurantor3
-                LEFT JOIN address d ON d.id = vaccount.driver WHERE vaccount.id = @id", con))
-            {
-                cmd.Parameters.AddWithValue("@id", acno);
-                con.Open();
-                table.Load(cmd.ExecuteReader());
-            }
-
-            foreach (DataRow row in table.Rows)
+            foreach (DataRow row in AccountRow(acno).Rows)
             {
                 string Str(string column) => row[column].ToString();
                 decimal Num(string column) => Conversions.ToDecimal(Conversion.Val(row[column].ToString()));
@@ -573,24 +557,37 @@ namespace DaldeTo
         }
 
         /// <summary>
+        /// The account's vaccount row with its account columns, its company code and the names of
+        /// its vehicle and people.
+        /// </summary>
+        internal static DataTable AccountRow(string acno)
+        {
+            var table = new DataTable();
+            using (var con = new SqlConnection(DataAccess.ConnectionString))
+            using (var cmd = new SqlCommand(@"SELECT vaccount.*, account.company, account.opening, account.dc, account.sgroup, account.UMRN, account.BACNAME,
+                    account.BIFSC, account.BACNO, account.BREFID, company.ccode, vehicle.vehicle_no, o.aname AS ownername, h.aname AS hirername,
+                    g1.aname AS g1name, g2.aname AS g2name, g3.aname AS g3name, d.aname AS drivername
+                FROM vaccount LEFT JOIN account ON account.id = vaccount.id LEFT JOIN company ON company.id = account.company
+                LEFT JOIN vehicle ON vehicle.id = vaccount.vehicle LEFT JOIN address o ON o.id = vehicle.owner
+                LEFT JOIN address h ON h.id = vaccount.baddress LEFT JOIN address g1 ON g1.id = vaccount.gurantor
+                LEFT JOIN address g2 ON g2.id = vaccount.gurantor2 LEFT JOIN address g3 ON g3.id = vaccount.gurantor3
+                LEFT JOIN address d ON d.id = vaccount.driver WHERE vaccount.id = @id", con))
+            {
+                cmd.Parameters.AddWithValue("@id", acno);
+                con.Open();
+                table.Load(cmd.ExecuteReader());
+            }
+            return table;
+        }
+
+        /// <summary>
         /// Marks an account name that another account of the company already has: the agreement
         /// date is added to the name and Label58 tells of it, which keeps BtnSave_Click from saving
         /// until the name is free.
         /// </summary>
         private void TxtAname_Leave(object sender, EventArgs e)
         {
-            int count;
-            using (var con = new SqlConnection(DataAccess.ConnectionString))
-            using (var cmd = new SqlCommand("SELECT COUNT(*) FROM account WHERE aname = @name AND id <> @id AND ISNULL(company, 0) = @cmpid", con))
-            {
-                cmd.Parameters.AddWithValue("@name", TxtAname.Text);
-                cmd.Parameters.AddWithValue("@id", TxtID.Text);
-                cmd.Parameters.AddWithValue("@cmpid", Conversions.ToInteger(TxtCCode.Tag));
-                con.Open();
-                count = Conversions.ToInteger(cmd.ExecuteScalar());
-            }
-
-            if (count > 0)
+            if (AccountNameTaken(TxtAname.Text, TxtID.Text, Conversions.ToInteger(TxtCCode.Tag)))
             {
                 TxtAname.Text = TxtAname.Text + " DT(" + DtpAgdt.Text + ")";
                 Label58.Text = "* This Same Name Account Already Exist";
@@ -599,6 +596,20 @@ namespace DaldeTo
             else
             {
                 Label58.Text = "*";
+            }
+        }
+
+        /// <summary>Whether another account of the company has the name.</summary>
+        internal static bool AccountNameTaken(string name, string acno, int company)
+        {
+            using (var con = new SqlConnection(DataAccess.ConnectionString))
+            using (var cmd = new SqlCommand("SELECT COUNT(*) FROM account WHERE aname = @name AND id <> @id AND ISNULL(company, 0) = @cmpid", con))
+            {
+                cmd.Parameters.AddWithValue("@name", name);
+                cmd.Parameters.AddWithValue("@id", acno);
+                cmd.Parameters.AddWithValue("@cmpid", company);
+                con.Open();
+                return Conversions.ToInteger(cmd.ExecuteScalar()) > 0;
             }
         }
 

@@ -140,6 +140,27 @@ namespace DaldeTo.Tests
         }
 
         [Fact]
+        public void HpCreateLoadsTheAccountWithItsCompanyAndTheNamesOfItsVehicleAndPeople()
+        {
+            var (acno, _) = SeedAccount(0);
+            string owner = SeedPerson(), hirer = SeedPerson(), vehicle = Database.NewId();
+            Database.Run($"INSERT INTO vehicle (id, vehicle_no, owner) VALUES ('{vehicle}', 'MH15 CD 9', '{owner}')");
+            Database.Run($"UPDATE vaccount SET vehicle = '{vehicle}', baddress = '{hirer}', finance = 90000 WHERE id = '{acno}'");
+            var row = HpCreate.AccountRow(acno).Rows[0];
+            Assert.Equal(("MH15 CD 9", owner, hirer, 90000), (row["vehicle_no"].ToString(), row["ownername"].ToString(), row["hirername"].ToString(), Convert.ToInt32(row["finance"])));
+            Assert.Equal((DataAccess.Companyid, DataAccess.Companycode), (Convert.ToInt32(row["company"]), row["ccode"].ToString()));
+        }
+
+        [Fact]
+        public void HpCreateFindsANameTakenByAnotherAccountOfTheCompany()
+        {
+            var (acno, _) = SeedAccount(0);
+            Assert.True(HpCreate.AccountNameTaken("Hirer " + acno, "", DataAccess.Companyid));
+            Assert.False(HpCreate.AccountNameTaken("Hirer " + acno, acno, DataAccess.Companyid));
+            Assert.False(HpCreate.AccountNameTaken("Hirer " + acno, "", DataAccess.Companyid + 1));
+        }
+
+        [Fact]
         public void HpCreateSpreadsFinanceChargesAndInsuranceOverTheMonthsRoundedUp()
         {
             Assert.Equal(new[] { 120001m, 10001m }, HpCreate.InstalmentFigures(0, 100000m, 19000m, 1001m, 0m, 12));
