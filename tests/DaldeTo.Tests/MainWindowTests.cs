@@ -16,8 +16,8 @@ namespace DaldeTo.Tests
         public MainWindowTests() => Database.Start();
 
         /// <summary>
-        /// Runs a handler of the main window. A search dialog it opens goes to <paramref name="search"/>;
-        /// every report window it opens, modal or not, is read and closed. Returns the reports'
+        /// Runs a handler of the main window. A search window it opens goes to <paramref name="search"/>
+        /// when given; every other window it opens, modal or not, is read and closed. Returns the reports'
         /// rows in the order they opened.
         /// </summary>
         private static List<DataTable> Click(FinanceMain main, string handler, Action<SearchRecord> search = null)
@@ -29,7 +29,7 @@ namespace DaldeTo.Tests
             {
                 try
                 {
-                    if (form is SearchRecord searchRecord) search(searchRecord);
+                    if (form is SearchRecord searchRecord && search != null) search(searchRecord);
                     else if (form is Report report) shown.Add((DataTable)report.DataGridView1.DataSource);
                     else if (form is RowsForm rows) shown.Add((DataTable)rows.DataGridView1.DataSource);
                     else error = new Exception("Unexpected window: " + form.Text + " " + string.Join(" ", form.Controls.Cast<Control>().Select(c => c.Text)));
