@@ -148,12 +148,13 @@ namespace DaldeTo.Tests
         [Fact]
         public void DisbursmentPendingListsFinanceNotYetPaidOut()
         {
-            string pending = Account(0), paid = Account(0);
+            string pending = Account(0), paid = Account(0), untouched = Account(0);
             Database.Run($"INSERT INTO vvoucher (id, vdate, acno, piamt, pdamt, vchtype) VALUES ('{Database.NewId()}', '2024-01-01', '{pending}', 6000, 0, 1), ('{Database.NewId()}', '2024-01-01', '{paid}', 10000, 0, 1)");
             Database.Run($"INSERT INTO TaskVch (vdate, receive, sno) VALUES ('2024-01-01', 1000, '{pending}'), ('2024-01-01', 0, '{paid}')");
             using var main = new FinanceMain();
             var rows = Click(main, "DisbursmentPendingToolStripMenuItem_Click").Single();
             Assert.Equal(3000, Convert.ToInt32(rows.Rows.Cast<DataRow>().Single(r => r["ID"].ToString() == pending)["PENDING"]));
+            Assert.Equal(10000, Convert.ToInt32(rows.Rows.Cast<DataRow>().Single(r => r["ID"].ToString() == untouched)["PENDING"]));
             Assert.DoesNotContain(paid, Column(rows, "ID"));
         }
 
