@@ -308,15 +308,13 @@ public sealed class FinanceCalculation
 
             int TII = 0;
             DBALANCE = PV;
-            DataTable VchDt = DbConnectSqlClient.Getrecord("Select vdate,iamt from vvoucher where acno = '" + SqlText(ACCOUNT_NO) + "' AND iamt > 0 order by vdate");
+            DataTable VchDt = DbConnectSqlClient.Getrecord("Select vdate,iamt,damt from vvoucher where acno = '" + SqlText(ACCOUNT_NO) + "' AND iamt > 0 order by vdate");
             foreach (DataRow vchRow in VchDt.Rows)
             {
                 if (decimal.Compare(FMethod, decimal.Zero) == 0)
                     DUE = Conversions.ToDecimal(Conversion.Val(vchRow["iamt"].ToString()));
                 else
                 {
-                    // The voucher query selects only vdate and iamt, so reading damt needs a
-                    // column the query does not return.
                     DUE = Conversions.ToDecimal(Conversion.Val(vchRow["damt"].ToString()));
                 }
 
