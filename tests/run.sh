@@ -15,7 +15,7 @@ runner=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')x
 out=$(mktemp)
 status=0
 for dll in tests/Ex.Tests/bin/Debug/net48/Ex.Tests.dll tests/DaldeTo.Tests/bin/Debug/net48/DaldeTo.Tests.dll tests/App.Tests/bin/Debug/net48/App.Tests.dll; do
-  xvfb-run -a mono "$runner" "$dll" -parallel none -noshadow 2>&1 | tee -a "$out"
+  timeout 900 xvfb-run -a mono "$runner" "$dll" -parallel none -noshadow 2>&1 | tee -a "$out"
   [[ ${PIPESTATUS[0]} == 0 ]] || status=1
 done
 read -r total failed < <(grep -oE 'Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+' "$out" |

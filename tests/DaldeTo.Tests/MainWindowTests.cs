@@ -162,7 +162,7 @@ namespace DaldeTo.Tests
         public void AllAddressListsEveryAddressWithItsArea()
         {
             string area = Database.NewId(), person = Database.NewId();
-            Database.Run($"INSERT INTO area (id, area) VALUES ('{area}', 'North'); INSERT INTO address (id, aname, area, mobile) VALUES ('{person}', 'Ravi', '{area}', '98450')");
+            Database.Run($"INSERT INTO area (id, area, pincode) VALUES ('{area}', 'North', '570001'); INSERT INTO address (id, aname, area, mobile) VALUES ('{person}', 'Ravi', '{area}', '98450')");
             using var main = new FinanceMain();
             var row = Click(main, "AllAddressToolStripMenuItem_Click").Single().Rows.Cast<DataRow>().Single(r => r["ID"].ToString() == person);
             Assert.Equal("North", row["AREA"].ToString());

@@ -35,6 +35,7 @@ namespace DaldeTo.Tests
             Assert.True(DbConnectSqlClient.dbconnected);
             var company = Database.Rows("SELECT id, company FROM company WHERE CDefault = 1").Rows[0];
             Program.Start();
+            ProjectFunction.SilentAlert = true;
             Assert.Equal((int)company["id"], DataAccess.Companyid);
             Assert.Equal(company["company"].ToString(), DataAccess.Companyname);
             Assert.Equal(1, DbConnectSqlClient.GetRecordCount(" FROM sys.Tables WHERE  Type = N'U' AND Name = N'vaccount'"));
