@@ -39,6 +39,20 @@ public partial class FinanceMain : Form
 		IconPictureBox2.Click += IconPictureBox2_Click;
 		CheckBox1.CheckedChanged += CheckBox1_CheckedChanged_1;
 		CheckBox2.CheckedChanged += CheckBox2_CheckedChanged;
+		SearchVehicleToolStripMenuItem.Click += SearchVehicleToolStripMenuItem_Click;
+	}
+
+	/// <summary>RSP > Search Vehicle: picks an account and opens its RSP account screen.</summary>
+	private void SearchVehicleToolStripMenuItem_Click(object sender, EventArgs e)
+	{
+		SearchRecord searchRecord = new SearchRecord("VACCOUNT", "")
+		{
+			SelectOnly = 1
+		};
+		if (searchRecord.ShowDialog() == DialogResult.OK)
+		{
+			new RSPAccount(searchRecord.SelectedSno).Show();
+		}
 	}
 
 	/// <summary>Opens the due report of the accounts in a recovery bar's dues bucket.</summary>

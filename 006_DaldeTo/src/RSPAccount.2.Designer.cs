@@ -26,10 +26,10 @@ namespace DaldeTo
 						{
 							global::System.Data.DataRow row = (global::System.Data.DataRow)enumerator.Current;
 							FMethod = (int)Math.Round(Conversion.Val(row["method"].ToString()));
-							VehicleNo = row["vehicle"].ToString();
-							HirerNo = row["baddress"].ToString();
-							G1 = row["gurantor"].ToString();
-							G2 = row["gurantor2"].ToString();
+							LblVehicleno.Tag = VehicleNo = row["vehicle"].ToString();
+							BorrowerToolStripMenuItem.Tag = HirerNo = row["baddress"].ToString();
+							Gurantor1ToolStripMenuItem.Tag = G1 = row["gurantor"].ToString();
+							Gurantor2ToolStripMenuItem.Tag = G2 = row["gurantor2"].ToString();
 							CmbSeized.SelectedIndex = (int)Math.Round(Conversion.Val(row["seized"].ToString()));
 							if (Conversions.ToBoolean(row["aclosed"]))
 							{
