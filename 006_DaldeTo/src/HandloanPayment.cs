@@ -7,8 +7,9 @@ using LorveVio.Model;
 namespace DaldeTo
 {
     /// <summary>
-    /// A hand-loan payment of the account: a voucher of vvoucher whose pdamt is a loan given out,
-    /// shown in the diminishing ledger as "Being Loan Given"; saving posts it to the accounts.
+    /// A hand-loan payment of the account: a vvoucher of a loan given out, phamt in the hand-loan
+    /// ledger or pdamt in the diminishing ledger ("Being Loan Given"), whichever the voucher holds;
+    /// saving posts it to the accounts.
     /// </summary>
     public class HandloanPayment : Form
     {
@@ -20,6 +21,7 @@ namespace DaldeTo
         internal Button BtnSave;
         private readonly VvoucherModel Voucher;
         private readonly bool IsNew;
+        private readonly bool HandLoan;
 
         public HandloanPayment(string vchno, string acno)
         {
@@ -30,11 +32,13 @@ namespace DaldeTo
             if (IsNew)
             {
                 Voucher = new VvoucherModel { Acno = acno };
+                HandLoan = true;
                 return;
             }
             DtpDate.Value = Voucher.Vdate;
             CmbMode.SelectedValue = Voucher.Mode;
-            TxtAmount.Value = Voucher.Pdamt;
+            HandLoan = Voucher.Phamt > 0;
+            TxtAmount.Value = HandLoan ? Voucher.Phamt : Voucher.Pdamt;
             TxtChqno.Text = Voucher.Chqno;
             TxtNote.Text = Voucher.Note;
         }
@@ -55,7 +59,10 @@ namespace DaldeTo
         {
             Voucher.Vdate = DtpDate.Value.Date;
             Voucher.Mode = Convert.ToString(CmbMode.SelectedValue);
-            Voucher.Pdamt = (int)TxtAmount.Value;
+            if (HandLoan)
+                Voucher.Phamt = (int)TxtAmount.Value;
+            else
+                Voucher.Pdamt = (int)TxtAmount.Value;
             Voucher.Chqno = TxtChqno.Text;
             Voucher.Note = TxtNote.Text;
             Voucher.Edate = DateTime.Now;
