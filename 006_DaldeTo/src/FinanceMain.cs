@@ -41,6 +41,20 @@ public partial class FinanceMain : Form
 		CheckBox2.CheckedChanged += CheckBox2_CheckedChanged;
 		LedgerToolStripMenuItem.Click += LedgerToolStripMenuItem_Click;
 		HPCreatToolStripMenuItem.Click += HPCreatToolStripMenuItem_Click;
+		SearchVehicleToolStripMenuItem.Click += SearchVehicleToolStripMenuItem_Click;
+	}
+
+	/// <summary>RSP > Search Vehicle: picks an account and opens its RSP account screen.</summary>
+	private void SearchVehicleToolStripMenuItem_Click(object sender, EventArgs e)
+	{
+		SearchRecord searchRecord = new SearchRecord("VACCOUNT", "")
+		{
+			SelectOnly = 1
+		};
+		if (searchRecord.ShowDialog() == DialogResult.OK)
+		{
+			new RSPAccount(searchRecord.SelectedSno).Show();
+		}
 	}
 
 	/// <summary>Masters > Address: a new address card.</summary>
