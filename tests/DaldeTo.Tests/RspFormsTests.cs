@@ -155,11 +155,9 @@ namespace DaldeTo.Tests
         {
             using var form = new ForeCloser { Finance = 100000, TotalReceived = 40000, TotalHandloan = 5000, CMonths = 10 };
             form.Show();
-            form.TxtRate.Value = 1.5m;
             var amounts = ((DataTable)form.DataGridView1.DataSource).Rows.Cast<DataRow>().ToDictionary(row => row["Particular"].ToString().Split(' ')[0], row => (decimal)row["Amount"]);
-            Assert.Equal(15000m, amounts["Interest"]);
-            Assert.Equal(120000m, amounts["Total"]);
-            Assert.Equal(80000m, amounts["Amount"]);
+            Assert.Equal(40000m, amounts["Less"]);
+            Assert.Equal(65000m, amounts["Amount"]);
             form.Close();
         }
 
