@@ -1,5 +1,4 @@
 using System;
-using Microsoft.Data.SqlClient;
 
 namespace DaldeTo
 {
@@ -23,7 +22,7 @@ namespace DaldeTo
                 "WHERE ISNULL(VACCOUNT.METHOD,0) < 2 AND ISNULL(VACCOUNT.ACLOSED,0) = 0 AND ISNULL(VACCOUNT.DUES,0) > 0 AND" + BranchFilter;
             if (ReportExtraSearch.Trim().Length > 0)
                 sql += " AND (" + ReportExtraSearch + ")";
-            ShowRows(sql + " ORDER BY VACCOUNT.DUES DESC, VACCOUNT.VNAME", "TOTALDUE", new SqlParameter("@Branch", BranchId));
+            ShowRows(sql + " ORDER BY VACCOUNT.DUES DESC, VACCOUNT.VNAME", "TOTALDUE", "@Branch", BranchId);
         }
     }
 }

@@ -4,7 +4,6 @@ using System.Windows.Forms;
 using LorveVio;
 using LorveVio.DatabaseHelper;
 using LorveVio.Model;
-using Microsoft.Data.SqlClient;
 using Microsoft.VisualBasic;
 
 namespace DaldeTo
@@ -36,13 +35,8 @@ namespace DaldeTo
             var account = new LorveVio.CustomFunction.AccountInfo { Acno = Voucher.Acno };
             account.GatherInfo();
             LblAcname.Text = account.AcName;
-            using (var con = new SqlConnection(DataAccess.ConnectionString))
-            using (var cmd = new SqlCommand("SELECT method FROM vaccount WHERE id = @id", con))
-            {
-                cmd.Parameters.AddWithValue("@id", Voucher.Acno);
-                con.Open();
-                Method = (int)Conversion.Val(Convert.ToString(cmd.ExecuteScalar()));
-            }
+            foreach (DataRow row in RspData.Rows("SELECT method FROM vaccount WHERE id = @id", "@id", Voucher.Acno).Rows)
+                Method = (int)Conversion.Val(row["method"].ToString());
             if (!IsNew)
             {
                 DtpVdate.Value = Voucher.Vdate;

@@ -1,5 +1,4 @@
 using System;
-using Microsoft.Data.SqlClient;
 
 namespace DaldeTo
 {
@@ -18,7 +17,6 @@ namespace DaldeTo
         {
             base.OnLoad(e);
             Text = ReportType + " Report";
-            var branch = new SqlParameter("@Branch", BranchId);
             switch (ReportType)
             {
                 case "RECOVERY":
@@ -28,7 +26,7 @@ namespace DaldeTo
                         "SUM(ISNULL(VVOUCHER.IAMT,0) + ISNULL(VVOUCHER.DAMT,0) + ISNULL(VVOUCHER.DUEINT,0) + ISNULL(VVOUCHER.HAMT,0)) AS TOTAL\r\n" +
                         "FROM VVOUCHER INNER JOIN VACCOUNT ON VACCOUNT.ID = VVOUCHER.ACNO" + AccountJoins +
                         "WHERE ISNULL(VVOUCHER.VCHTYPE,0) = 0 AND ISNULL(VVOUCHER.BOUNCE,0) = 0 AND" + BranchFilter +
-                        "GROUP BY VACCOUNT.ID, VACCOUNT.VNAME, VEHICLE.VEHICLE_NO ORDER BY VACCOUNT.VNAME", "TOTAL", branch);
+                        "GROUP BY VACCOUNT.ID, VACCOUNT.VNAME, VEHICLE.VEHICLE_NO ORDER BY VACCOUNT.VNAME", "TOTAL", "@Branch", BranchId);
                     break;
                 case "POS":
                     // Principal outstanding of each live account: the finance less its share of
@@ -40,7 +38,7 @@ namespace DaldeTo
                         "ISNULL(VACCOUNT.INS1,0) * ISNULL(VACCOUNT.MONTH1,0) + ISNULL(VACCOUNT.INS2,0) * ISNULL(VACCOUNT.MONTH2,0) + ISNULL(VACCOUNT.INS3,0) * ISNULL(VACCOUNT.MONTH3,0) AS AGREEMENT,\r\n" +
                         "(SELECT ISNULL(SUM(ISNULL(VVOUCHER.IAMT,0) + ISNULL(VVOUCHER.DAMT,0)),0) FROM VVOUCHER WHERE VVOUCHER.ACNO = VACCOUNT.ID AND ISNULL(VVOUCHER.VCHTYPE,0) = 0 AND ISNULL(VVOUCHER.BOUNCE,0) = 0) AS RECEIVED\r\n" +
                         "FROM VACCOUNT" + AccountJoins +
-                        "WHERE ISNULL(VACCOUNT.METHOD,0) < 2 AND ISNULL(VACCOUNT.ACLOSED,0) = 0 AND" + BranchFilter + ") A ORDER BY VNAME", "POS", branch);
+                        "WHERE ISNULL(VACCOUNT.METHOD,0) < 2 AND ISNULL(VACCOUNT.ACLOSED,0) = 0 AND" + BranchFilter + ") A ORDER BY VNAME", "POS", "@Branch", BranchId);
                     break;
                 case "TIMEGIVEN":
                     // Live accounts given time up to a date (a blank date is stored as 1900-01-01).
@@ -48,19 +46,19 @@ namespace DaldeTo
                         "VACCOUNT.DUES, VACCOUNT.TOTALDUE, VACCOUNT.LASTRECEIVED FROM VACCOUNT" + AccountJoins +
                         "LEFT JOIN ADDRESS ON ADDRESS.ID = VACCOUNT.BADDRESS\r\n" +
                         "WHERE VACCOUNT.TIMEUPTO > '1900-01-01' AND ISNULL(VACCOUNT.METHOD,0) < 2 AND ISNULL(VACCOUNT.ACLOSED,0) = 0 AND" + BranchFilter +
-                        "ORDER BY VACCOUNT.TIMEUPTO", null, branch);
+                        "ORDER BY VACCOUNT.TIMEUPTO", null, "@Branch", BranchId);
                     break;
                 case "SEIZINGVOUCHER":
                     ShowRows("SELECT SEIZING.ID, SEIZING.SDATE, SEIZING.ACNO, VACCOUNT.VNAME, VEHICLE.VEHICLE_NO, SEIZING.TOKEN, SEIZING.SNAME, SEIZING.GURAGE, SEIZING.SNOTE,\r\n" +
                         "SEIZING.PAMOUNT, SEIZING.MODE, SEIZING.AMOUNT, SEIZING.RDATE, SEIZING.RMODE, SEIZING.RAMOUNT, SEIZING.RNOTE\r\n" +
                         "FROM SEIZING LEFT JOIN VACCOUNT ON VACCOUNT.ID = SEIZING.ACNO" + AccountJoins +
-                        "WHERE" + BranchFilter + "ORDER BY SEIZING.SDATE", "AMOUNT", branch);
+                        "WHERE" + BranchFilter + "ORDER BY SEIZING.SDATE", "AMOUNT", "@Branch", BranchId);
                     break;
                 case "CHEQUE DEPOSITED":
                     // A cheque voucher marked Posted has gone to the bank.
                     ShowRows("SELECT CHEQUE.ID, CHEQUE.DDATE, CHEQUE.CDATE, CHEQUE.CNO, CHEQUE.BANK, CHEQUE.CAMT, CHEQUE.ACNO, VACCOUNT.VNAME, CHEQUE.MODE, CHEQUE.BOUNCE\r\n" +
                         "FROM CHEQUE LEFT JOIN VACCOUNT ON VACCOUNT.ID = CHEQUE.ACNO" + AccountJoins +
-                        "WHERE ISNULL(CHEQUE.POSTED,0) = 1 AND" + BranchFilter + "ORDER BY CHEQUE.DDATE", "CAMT", branch);
+                        "WHERE ISNULL(CHEQUE.POSTED,0) = 1 AND" + BranchFilter + "ORDER BY CHEQUE.DDATE", "CAMT", "@Branch", BranchId);
                     break;
             }
         }

@@ -1,6 +1,5 @@
 using System.Data;
 using System.Windows.Forms;
-using Microsoft.Data.SqlClient;
 
 namespace DaldeTo
 {
@@ -36,30 +35,17 @@ namespace DaldeTo
         }
 
         /// <summary>
-        /// Shows the rows of the query; the line under the grid counts them and, when a column is
-        /// named, adds up that column.
+        /// Shows the rows of the query, whose parameters come as name, value, name, value ...; the
+        /// line under the grid counts them and, when a column is named, adds up that column.
         /// </summary>
-        protected DataTable ShowRows(string sql, string sumColumn, params SqlParameter[] parameters)
+        protected DataTable ShowRows(string sql, string sumColumn, params object[] parameters) => ShowRows(RspData.Rows(sql, parameters), sumColumn);
+
+        protected DataTable ShowRows(DataTable rows, string sumColumn)
         {
-            DataTable rows = Rows(sql, parameters);
             DataGridView1.DataSource = rows;
             LblTotal.Text = rows.Rows.Count + " rows";
             if (sumColumn != null)
                 LblTotal.Text += " : " + sumColumn + " = " + rows.Compute("SUM(" + sumColumn + ")", "");
-            return rows;
-        }
-
-        /// <summary>The rows of a query whose values come as parameters.</summary>
-        internal static DataTable Rows(string sql, params SqlParameter[] parameters)
-        {
-            var rows = new DataTable();
-            using (var connection = new SqlConnection(LorveVio.DataAccess.ConnectionString))
-            using (var command = new SqlCommand(sql, connection))
-            {
-                command.Parameters.AddRange(parameters);
-                connection.Open();
-                rows.Load(command.ExecuteReader());
-            }
             return rows;
         }
     }

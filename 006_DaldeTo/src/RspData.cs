@@ -6,8 +6,8 @@ using Microsoft.Data.SqlClient;
 namespace DaldeTo
 {
     /// <summary>
-    /// Queries with their values as parameters, and the field layout shared by the vouchers and
-    /// reports that the RSP account screen opens.
+    /// Queries with their values as parameters, for the forms written for the program, and the
+    /// field layout shared by the vouchers and reports that the RSP account screen opens.
     /// </summary>
     internal static class RspData
     {

@@ -4,7 +4,6 @@ using System.Windows.Forms;
 using LorveVio;
 using LorveVio.DatabaseHelper;
 using LorveVio.Model;
-using Microsoft.Data.SqlClient;
 
 namespace DaldeTo
 {
@@ -60,14 +59,14 @@ namespace DaldeTo
 
         public void LoadRows()
         {
-            var search = new SqlParameter("@Search", "%" + TxtSearch.Text + "%");
+            string search = "%" + TxtSearch.Text + "%";
             switch (Kind)
             {
                 case "USERDEFINE":
                     // The user-defined entries made on accounts, with the name of their kind.
                     ShowRows("SELECT DUSERDEFINE.ID, DUSERDEFINE.UDATE, USERDEFINE.UNAME, DUSERDEFINE.ACNO, VACCOUNT.VNAME, DUSERDEFINE.UDNOTE, DUSERDEFINE.USERID\r\n" +
                         "FROM DUSERDEFINE LEFT JOIN USERDEFINE ON USERDEFINE.ID = DUSERDEFINE.UID LEFT JOIN VACCOUNT ON VACCOUNT.ID = DUSERDEFINE.ACNO\r\n" +
-                        "WHERE CONCAT(USERDEFINE.UNAME, ' ', DUSERDEFINE.ACNO, ' ', VACCOUNT.VNAME, ' ', DUSERDEFINE.UDNOTE) LIKE @Search ORDER BY DUSERDEFINE.UDATE DESC", null, search);
+                        "WHERE CONCAT(USERDEFINE.UNAME, ' ', DUSERDEFINE.ACNO, ' ', VACCOUNT.VNAME, ' ', DUSERDEFINE.UDNOTE) LIKE @Search ORDER BY DUSERDEFINE.UDATE DESC", null, "@Search", search);
                     break;
                 case "SUBGROUP":
                     // The branches.
@@ -78,15 +77,15 @@ namespace DaldeTo
                 case "ATASK":
                     // The open tasks.
                     ShowRows("SELECT ID, TDATE, TITLE, MESSAGE, FSTATUS, USERID FROM ATASK\r\n" +
-                        "WHERE ISNULL(FCLOSE,0) = 0 AND CONCAT(TITLE, ' ', MESSAGE) LIKE @Search ORDER BY TDATE, ID", null, search);
+                        "WHERE ISNULL(FCLOSE,0) = 0 AND CONCAT(TITLE, ' ', MESSAGE) LIKE @Search ORDER BY TDATE, ID", null, "@Search", search);
                     break;
                 case "VACCOUNT":
                     ShowRows("SELECT VACCOUNT.ID, VACCOUNT.VNAME, VEHICLE.VEHICLE_NO, ADDRESS.ANAME AS HIRER, ADDRESS.MOBILE, VACCOUNT.AGDATE, VACCOUNT.FINANCE\r\n" +
                         "FROM VACCOUNT LEFT JOIN VEHICLE ON VEHICLE.ID = VACCOUNT.VEHICLE LEFT JOIN ADDRESS ON ADDRESS.ID = VACCOUNT.BADDRESS\r\n" +
-                        "WHERE CONCAT(VACCOUNT.ID, ' ', VACCOUNT.VNAME, ' ', VEHICLE.VEHICLE_NO, ' ', ADDRESS.ANAME) LIKE @Search ORDER BY VACCOUNT.VNAME", null, search);
+                        "WHERE CONCAT(VACCOUNT.ID, ' ', VACCOUNT.VNAME, ' ', VEHICLE.VEHICLE_NO, ' ', ADDRESS.ANAME) LIKE @Search ORDER BY VACCOUNT.VNAME", null, "@Search", search);
                     break;
                 case "LETTER":
-                    ShowRows("SELECT ID, TITLE, LTYPE FROM LETTER WHERE ISNULL(TITLE,'') LIKE @Search ORDER BY TITLE", null, search);
+                    ShowRows("SELECT ID, TITLE, LTYPE FROM LETTER WHERE ISNULL(TITLE,'') LIKE @Search ORDER BY TITLE", null, "@Search", search);
                     break;
             }
         }

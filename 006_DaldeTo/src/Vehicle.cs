@@ -2,7 +2,6 @@ using System;
 using System.Data;
 using System.Windows.Forms;
 using LorveVio;
-using Microsoft.Data.SqlClient;
 
 namespace DaldeTo
 {
@@ -23,15 +22,7 @@ namespace DaldeTo
             CmbOwner.SelectedIndex = -1;
             if (string.IsNullOrEmpty(vehicleId))
                 return;
-            var table = new DataTable();
-            using (var con = new SqlConnection(DataAccess.ConnectionString))
-            using (var cmd = new SqlCommand("SELECT id, vehicle_no, owner, engine, chassis, model FROM vehicle WHERE id = @id", con))
-            {
-                cmd.Parameters.AddWithValue("@id", vehicleId);
-                con.Open();
-                table.Load(cmd.ExecuteReader());
-            }
-            foreach (DataRow row in table.Rows)
+            foreach (DataRow row in RspData.Rows("SELECT id, vehicle_no, owner, engine, chassis, model FROM vehicle WHERE id = @id", "@id", vehicleId).Rows)
             {
                 txtsno.Text = row["id"].ToString();
                 TxtVehicle_no.Text = row["vehicle_no"].ToString();
@@ -51,20 +42,8 @@ namespace DaldeTo
             string query = isNew
                 ? "INSERT INTO vehicle (id, vehicle_no, owner, engine, chassis, model, edate, userid) VALUES (@id, @vehicle_no, @owner, @engine, @chassis, @model, @edate, @userid)"
                 : "UPDATE vehicle SET vehicle_no = @vehicle_no, owner = @owner, engine = @engine, chassis = @chassis, model = @model, edate = @edate, userid = @userid WHERE id = @id";
-            using (var con = new SqlConnection(DataAccess.ConnectionString))
-            using (var cmd = new SqlCommand(query, con))
-            {
-                cmd.Parameters.AddWithValue("@id", txtsno.Text);
-                cmd.Parameters.AddWithValue("@vehicle_no", TxtVehicle_no.Text);
-                cmd.Parameters.AddWithValue("@owner", Convert.ToString(CmbOwner.SelectedValue));
-                cmd.Parameters.AddWithValue("@engine", TxtEngine.Text);
-                cmd.Parameters.AddWithValue("@chassis", TxtChassis.Text);
-                cmd.Parameters.AddWithValue("@model", TxtModel.Text);
-                cmd.Parameters.AddWithValue("@edate", DateTime.Now);
-                cmd.Parameters.AddWithValue("@userid", DataAccess.Username);
-                con.Open();
-                cmd.ExecuteNonQuery();
-            }
+            RspData.Run(query, "@id", txtsno.Text, "@vehicle_no", TxtVehicle_no.Text, "@owner", Convert.ToString(CmbOwner.SelectedValue), "@engine", TxtEngine.Text,
+                "@chassis", TxtChassis.Text, "@model", TxtModel.Text, "@edate", DateTime.Now, "@userid", DataAccess.Username);
             DialogResult = DialogResult.OK;
             Close();
         }
