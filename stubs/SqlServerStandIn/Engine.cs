@@ -44,8 +44,6 @@ namespace SqlServerStandIn
             Exec("PRAGMA busy_timeout = 5000");
             Exec("CREATE TEMP VIEW sys_tables AS SELECT name COLLATE NOCASE AS name, 'U' AS type, 'USER_TABLE' AS type_desc "
                 + "FROM main.sqlite_master WHERE type = 'table' AND name NOT LIKE 'sqlite%'");
-            Exec("CREATE TEMP VIEW information_schema_tables AS SELECT 'DaldeTo' AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, "
-                + "name COLLATE NOCASE AS TABLE_NAME, 'BASE TABLE' AS TABLE_TYPE FROM main.sqlite_master WHERE type = 'table' AND name NOT LIKE 'sqlite%'");
             Exec("CREATE TEMP VIEW information_schema_columns AS SELECT 'DaldeTo' AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, "
                 + "m.name COLLATE NOCASE AS TABLE_NAME, p.name COLLATE NOCASE AS COLUMN_NAME, p.cid + 1 AS ORDINAL_POSITION, "
                 + "p.dflt_value AS COLUMN_DEFAULT, CASE p.\"notnull\" WHEN 1 THEN 'NO' ELSE 'YES' END AS IS_NULLABLE, "
