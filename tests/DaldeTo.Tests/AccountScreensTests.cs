@@ -1,17 +1,13 @@
 using System.Linq;
-using System.Reflection;
 using System.Windows.Forms;
 using LorveVio;
+using static DaldeTo.Tests.FormInternals;
 
 namespace DaldeTo.Tests
 {
     public class AccountScreensTests
     {
         public AccountScreensTests() => Database.Start();
-
-        private static T Field<T>(object form, string name) => (T)form.GetType().GetField(name, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public).GetValue(form);
-
-        private static void Invoke(object form, string handler) => form.GetType().GetMethod(handler, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(form, new object[] { form, EventArgs.Empty });
 
         /// <summary>A person of the given id, named after it, aged 40, of Nashik.</summary>
         private static string SeedPerson([System.Runtime.CompilerServices.CallerMemberName] string name = "")

@@ -1,4 +1,5 @@
 using System.Data;
+using System.Reflection;
 using System.Runtime.CompilerServices;
 using LorveVio;
 
@@ -26,5 +27,13 @@ namespace DaldeTo.Tests
 
         /// <summary>A key no other test uses.</summary>
         public static string NewId([CallerMemberName] string name = "") => name.Substring(0, Math.Min(name.Length, 20)) + Guid.NewGuid().ToString("N").Substring(0, 8);
+    }
+
+    /// <summary>Reaches a form's private controls and handlers, as its events would.</summary>
+    public static class FormInternals
+    {
+        public static T Field<T>(object form, string name) => (T)form.GetType().GetField(name, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public).GetValue(form);
+
+        public static void Invoke(object form, string handler) => form.GetType().GetMethod(handler, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(form, new object[] { form, EventArgs.Empty });
     }
 }

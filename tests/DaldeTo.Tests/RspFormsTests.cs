@@ -1,6 +1,5 @@
 using System.Data;
 using System.Linq;
-using System.Reflection;
 using System.Windows.Forms;
 using LorveVio;
 
@@ -11,7 +10,7 @@ namespace DaldeTo.Tests
     {
         public RspFormsTests() => Database.Start();
 
-        private static void Save(Form form) => form.GetType().GetMethod("BtnSave_Click", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(form, new object[] { form, EventArgs.Empty });
+        private static void Save(Form form) => FormInternals.Invoke(form, "BtnSave_Click");
 
         /// <summary>An account of the company with a cash account to pay through; returns (account, cash).</summary>
         private static (string acno, string cash) SeedAccount()

@@ -1,18 +1,14 @@
 using System.Linq;
-using System.Reflection;
 using System.Windows.Forms;
 using DaldeTo.My;
 using LorveVio;
+using static DaldeTo.Tests.FormInternals;
 
 namespace DaldeTo.Tests
 {
     public class StartTests
     {
         public StartTests() => Database.Start();
-
-        private static T Field<T>(object form, string name) => (T)form.GetType().GetField(name, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public).GetValue(form);
-
-        private static void Invoke(object form, string handler) => form.GetType().GetMethod(handler, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(form, new object[] { form, EventArgs.Empty });
 
         /// <summary>A company of its own with live accounts of 0, 3, 6 and 10 dues and one closed.</summary>
         private static int SeedCompany()
