@@ -12,6 +12,9 @@ namespace DaldeTo
             Application.EnableVisualStyles();
             Application.SetCompatibleTextRenderingDefault(false);
             Start();
+            using (var login = new Login())
+                if (login.ShowDialog() != DialogResult.OK)
+                    return;
             Application.AddMessageFilter(new MessageFilter());
             Application.Run(MyProject.Forms.Main);
         }

@@ -34,9 +34,11 @@ namespace DaldeTo
             flowPanel.Controls.Add(panel);
         }
 
+        /// <summary>Shows the message in a box; an empty message is a silent save and shows nothing.</summary>
         public static void AlertMessage(string message, string title, int kind)
         {
-            MessageBox.Show(message, title);
+            if (!string.IsNullOrEmpty(message))
+                MessageBox.Show(message, title);
         }
 
         public static string UniqueId() => LorveVio.CustomFunction.UniqueId.UniqueIdString();

@@ -1,4 +1,4 @@
-// Stand-in for the WebView2 browser host (SCOPE.md: the real package breaks a form under Mono): a
+// Stand-in for the WebView2 browser host (the real package breaks a form under Mono; README: Stand-ins): a
 // plain control with the members the designer sets; it shows no page.
 using System.ComponentModel;
 using System.Drawing;

@@ -94,7 +94,9 @@ namespace DaldeTo.Tests
         public void EmiReceiveSavesTheReceiptAndPostsItToTheLedger()
         {
             var (acno, cash) = SeedAccount(0);
-            using var receipt = Receipt("", acno, cash, 1500);
+            EmiReceive receipt = null;
+            Assert.Equal(0, MessageBoxes(() => receipt = Receipt("", acno, cash, 1500)));
+            using var _ = receipt;
             var vch = Database.Rows($"SELECT id, iamt, damt, vchtype FROM vvoucher WHERE acno = '{acno}'").Rows[0];
             Assert.Equal((1500, 0, 0), (Convert.ToInt32(vch["iamt"]), Convert.ToInt32(vch["damt"]), Convert.ToInt32(vch["vchtype"])));
             var entry = Database.Rows($"SELECT d_name, c_name, amount, vchid FROM voucher WHERE sno = '{vch["id"]}'").Rows.Cast<System.Data.DataRow>().Single();

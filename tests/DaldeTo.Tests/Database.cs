@@ -1,6 +1,9 @@
+using System.Collections.Generic;
 using System.Data;
+using System.Linq;
 using System.Reflection;
 using System.Runtime.CompilerServices;
+using System.Windows.Forms;
 using LorveVio;
 
 namespace DaldeTo.Tests
@@ -35,5 +38,23 @@ namespace DaldeTo.Tests
         public static T Field<T>(object form, string name) => (T)form.GetType().GetField(name, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public).GetValue(form);
 
         public static void Invoke(object form, string handler) => form.GetType().GetMethod(handler, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(form, new object[] { form, EventArgs.Empty });
+
+        /// <summary>Runs the action with the notices on, closing each message box it shows; returns how many it showed.</summary>
+        public static int MessageBoxes(Action action)
+        {
+            var seen = new HashSet<Form>(Application.OpenForms.Cast<Form>());
+            int count = 0;
+            using var timer = new Timer { Interval = 50 };
+            timer.Tick += (sender, e) =>
+            {
+                foreach (Form box in Application.OpenForms.Cast<Form>().Where(f => f.Modal && f.Visible).ToList())
+                    if (seen.Add(box)) { count++; box.Close(); }
+            };
+            timer.Start();
+            ProjectFunction.SilentAlert = false;
+            try { action(); }
+            finally { ProjectFunction.SilentAlert = true; }
+            return count;
+        }
     }
 }

@@ -38,6 +38,26 @@ namespace DaldeTo.Tests
         }
 
         [Fact]
+        public void SeededAdminSignsInAndAWrongPasswordIsRefused()
+        {
+            using var login = new Login();
+            login.TxtUserId.Text = "admin";
+            login.TxtPassword.Text = "wrong";
+            Assert.Equal(1, MessageBoxes(() => Invoke(login, "BtnLogin_Click")));
+            Assert.Equal(0, DataAccess.USERID);
+            Assert.Equal(DialogResult.None, login.DialogResult);
+            login.TxtPassword.Text = "admin";
+            try
+            {
+                Invoke(login, "BtnLogin_Click");
+                Assert.Equal(DialogResult.OK, login.DialogResult);
+                Assert.Equal((1, "Admin"), (DataAccess.USERID, DataAccess.Username));
+                Assert.Equal((int)Database.Rows("SELECT id FROM userlogin WHERE userid = 'admin'").Rows[0]["id"], DataAccess.UserIdNo);
+            }
+            finally { (DataAccess.USERID, DataAccess.UserIdNo, DataAccess.Username) = (0, 0, ""); }
+        }
+
+        [Fact]
         public void DashboardDrawsTheRecoveryBarsAndTilesFromTheData()
         {
             int before = DataAccess.Companyid;
