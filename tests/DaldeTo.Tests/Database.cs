@@ -39,20 +39,25 @@ namespace DaldeTo.Tests
 
         public static void Invoke(object form, string handler) => form.GetType().GetMethod(handler, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(form, new object[] { form, EventArgs.Empty });
 
-        /// <summary>Runs the action with the notices on, closing each message box it shows; returns how many it showed.</summary>
-        public static int MessageBoxes(Action action)
+        /// <summary>Runs the action, handing each modal window it opens that is not in <paramref name="seen"/> to <paramref name="answer"/> while it waits.</summary>
+        public static void Answering(HashSet<Form> seen, Action action, Action<Form> answer)
         {
-            var seen = new HashSet<Form>(Application.OpenForms.Cast<Form>());
-            int count = 0;
             using var timer = new Timer { Interval = 50 };
             timer.Tick += (sender, e) =>
             {
-                foreach (Form box in Application.OpenForms.Cast<Form>().Where(f => f.Modal && f.Visible).ToList())
-                    if (seen.Add(box)) { count++; box.Close(); }
+                foreach (Form form in Application.OpenForms.Cast<Form>().Where(f => f.Modal && f.Visible).ToList())
+                    if (seen.Add(form)) answer(form);
             };
             timer.Start();
+            action();
+        }
+
+        /// <summary>Runs the action with the notices on, closing each message box it shows; returns how many it showed.</summary>
+        public static int MessageBoxes(Action action)
+        {
+            int count = 0;
             ProjectFunction.SilentAlert = false;
-            try { action(); }
+            try { Answering(new HashSet<Form>(Application.OpenForms.Cast<Form>()), action, box => { count++; box.Close(); }); }
             finally { ProjectFunction.SilentAlert = true; }
             return count;
         }

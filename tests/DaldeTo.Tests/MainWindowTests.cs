@@ -37,17 +37,7 @@ namespace DaldeTo.Tests
                 catch (Exception ex) { error = ex; }
                 finally { if (form.Visible && form.DialogResult == DialogResult.None) form.Close(); }
             }
-            using (var timer = new Timer { Interval = 50 })
-            {
-                timer.Tick += (sender, e) =>
-                {
-                    foreach (Form form in Application.OpenForms.Cast<Form>().Where(f => f.Modal && f.Visible).ToList())
-                        if (seen.Add(form)) Answer(form);
-                };
-                timer.Start();
-                typeof(FinanceMain).GetMethod(handler, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(main, new object[] { main, EventArgs.Empty });
-                timer.Stop();
-            }
+            FormInternals.Answering(seen, () => typeof(FinanceMain).GetMethod(handler, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(main, new object[] { main, EventArgs.Empty }), Answer);
             foreach (Form form in Application.OpenForms.Cast<Form>().Where(f => f.Visible).ToList())
                 if (seen.Add(form)) Answer(form);
             if (error != null) throw error;
