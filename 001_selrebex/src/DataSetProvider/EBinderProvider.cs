@@ -193,6 +193,7 @@ namespace selrebex.DataSetProvider
 			{
 				if (EBinderProvider.isSelrebexType(value) && this.m_target != value)
 				{
+					this.closeTargetEvents();
 					this.m_target = value;
 					this.AllowUpdateOnChange = ((this.m_target != null && this.m_target.GetType().GetEvent("Change") != null) ? true : false);
 					this.updateCoreList();
@@ -528,8 +529,8 @@ namespace selrebex.DataSetProvider
 																				{
 																					n = 11;
 																				}
+																				editType.SetValue(v2, n, null);
 																			}
-																			editType.SetValue(v2, n, null);
 																		}
 																	}
 																}
@@ -939,14 +940,14 @@ namespace selrebex.DataSetProvider
 								Type t = ci.GetType();
 								if (t != null)
 								{
-									// For plain objects, c indexes the public properties in the
-									// order reflection returns them.
-									PropertyInfo[] pInfos = t.GetProperties();
+									// For plain objects, c indexes the manager's item properties,
+									// in the order the columns were built.
+									PropertyDescriptorCollection pInfos = this.m_CurrencyManager.GetItemProperties();
 									if (pInfos != null)
 									{
-										oOld = pInfos[c].GetValue(ci, null);
-										pInfos[c].SetValue(ci, n, null);
-										oNew = pInfos[c].GetValue(ci, null);
+										oOld = pInfos[c].GetValue(ci);
+										pInfos[c].SetValue(ci, n);
+										oNew = pInfos[c].GetValue(ci);
 									}
 								}
 							}
@@ -1235,8 +1236,8 @@ namespace selrebex.DataSetProvider
 		}
 
 		/// <summary>
-		/// This keeps at most one queued index. The first change after BeginUpdate is kept and
-		/// later single-row changes are dropped. A -1 (whole list changed) empties the queue and
+		/// Each changed row index is queued once; single-row changes after a queued -1 are
+		/// dropped. A -1 (whole list changed) empties the queue and
 		/// then takes the empty slot, so EndUpdate rebuilds the list once instead of touching rows
 		/// one by one.
 		/// </summary>
@@ -1252,7 +1253,7 @@ namespace selrebex.DataSetProvider
 				{
 					this.m_nItemChanged.Clear();
 				}
-				if (this.m_nItemChanged.Count == 0)
+				if (this.m_nItemChanged.Count == 0 || (!this.m_nItemChanged.Contains(-1) && !this.m_nItemChanged.Contains(nIndex)))
 				{
 					this.m_nItemChanged.Add(nIndex);
 				}
