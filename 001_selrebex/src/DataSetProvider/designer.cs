@@ -114,7 +114,8 @@ namespace selrebex.DataSetProvider
                     }
                     // Seeds newValue from the preselected item, since setting SelectedIndex before
                     // the list is shown may not raise the change event.
-                    listBox.updateValue();
+                    if (!listBox.updateValue())
+                        listBox.newValue = Convert.ToString(value);
                     wfes.DropDownControl(listBox);														// show the listbox
                     if (!listBox.cancel)
                     {
