@@ -239,7 +239,7 @@ namespace selrebex.EXGRIDLib
 				object nRet = null;
 				WCFmtGVar( m_nHandle, 10, ref nRet );
 				// The native value is treated as a GDI font handle and converted to a new Font.
-				return System.Drawing.Font.FromHfont((IntPtr)nRet);
+				return System.Drawing.Font.FromHfont(new IntPtr((int)nRet));
 			}
 			set
 			{
