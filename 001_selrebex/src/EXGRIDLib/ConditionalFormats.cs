@@ -42,8 +42,8 @@ namespace selrebex.EXGRIDLib
 		}
 
 		/// <summary>
-		/// Runs after every Clear(), including the one inside refresh, so the native formats are
-		/// removed as well.
+		/// Runs after every Clear(), so the native formats are removed as well; refresh clears
+		/// only the managed list.
 		/// </summary>
 		protected override void OnClearComplete() 
 		{
@@ -57,12 +57,12 @@ namespace selrebex.EXGRIDLib
 		/// </summary>
 		internal void refresh()
 		{
-			// This Clear also empties the native side through OnClearComplete before the loop
+			// This clears only the managed list, so the native side keeps its formats before the loop
 			// reads the count.
-			Clear();
-			// The loop bound calls the native count on every pass, and each pass looks up key 1.
+			InnerList.Clear();
+			// The loop bound calls the native count on every pass, and each pass looks up key i.
 			for ( int i = 0; i < WCFmts( m_nHandle, 1, null, null); i ++ )
-				List.Add( new ConditionalFormat(new System.IntPtr( WCFmts( m_nHandle, 0, 1, null))));
+				List.Add( new ConditionalFormat(new System.IntPtr( WCFmts( m_nHandle, 0, i, null))));
 		}
 
 		/// <summary>
