@@ -39,19 +39,20 @@ namespace selrebex.EXGRIDLib
 			System.Windows.Forms.Design.IWindowsFormsEditorService editorService = (System.Windows.Forms.Design.IWindowsFormsEditorService) provider.GetService( typeof( System.Windows.Forms.Design.IWindowsFormsEditorService ) );
 			if( editorService != null && context.Instance != null )
 			{
+				System.Windows.Forms.Form dlg = null;
 				try
 				{
 					// The handle is zero whenever no designer is live, so the resize handler never
 					// forwards to a stale designer.
 					this.DesignerHandle = IntPtr.Zero;
-					System.Windows.Forms.Form dlg = new System.Windows.Forms.Form();
+					dlg = new System.Windows.Forms.Form();
 					dlg.Size = new System.Drawing.Size( 768, 512 );
 					dlg.Resize += new EventHandler( designerForm_Resize );
 					dlg.Text = "http://www.vendor.example - Visual Design page";
 					object[] Parameters = new object[] { dlg.Handle };
 					// Reflection requires the edited component to have a non-public instance
 					// method newDesigner taking a window handle. If it is absent, m is null and
-					// the call throws into the catch below, which returns null.
+					// the call throws into the catch below, which returns the original value.
 					System.Reflection.MethodInfo m = context.Instance.GetType().GetMethod("newDesigner", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic );
 					object r = m.Invoke( context.Instance, Parameters );
 					if ( r != null )
@@ -71,14 +72,16 @@ namespace selrebex.EXGRIDLib
 						}
 					}
 					dlg.Resize -= new EventHandler( this.designerForm_Resize );
+					dlg.Dispose();
 					dlg = null;
 					this.DesignerHandle = IntPtr.Zero;
 				}
 				catch ( Exception )
 				{
-					// Any failure, including an invoke or reflection error, yields null instead of
-					// the original value.
-					return null;
+					// Any failure, including an invoke or reflection error, yields the original value.
+					if ( dlg != null )
+						dlg.Dispose();
+					return value;
 				}
 				return returnValue;
 			}
