@@ -243,8 +243,10 @@ namespace selrebex.EXGRIDLib
 			}
 			set
 			{
-				// ToHfont creates a new GDI handle, which is passed as an int.
-				WCFmtSVar( m_nHandle, 10, (int)value.ToHfont());
+				// ToHfont creates a new GDI handle, which is passed as an int and then deleted.
+				IntPtr hFont = value.ToHfont();
+				WCFmtSVar( m_nHandle, 10, (int)hFont);
+				Items.DeleteObject(hFont);
 			}
 		}
 

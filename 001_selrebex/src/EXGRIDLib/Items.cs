@@ -35,6 +35,9 @@ namespace selrebex.EXGRIDLib
 		[DllImport("exgrid.net",EntryPoint="WIGVar2")]
 		private static extern void WIGVar2(IntPtr Handle, int ID, int Item, object ColIndex, object P1, object P2, object P3, object P4, ref object Result);
 
+		[DllImport("gdi32.dll")]
+		internal static extern bool DeleteObject(IntPtr hObject);
+
 		/// <summary>
 		/// This is the only state the instance holds, and every call forwards it. Two Items objects
 		/// built over the same handle act on the same control.
@@ -1463,7 +1466,9 @@ namespace selrebex.EXGRIDLib
 		{
 			// ToHfont creates a font handle each time, and it is passed as an int through the
 			// value slot.
-			WISInt(m_nHandle, 178, Item, null, (int)pVal.ToHfont());
+			IntPtr hFont = pVal.ToHfont();
+			WISInt(m_nHandle, 178, Item, null, (int)hFont);
+			DeleteObject(hFont);
 		}
 
 		/// <summary>
@@ -1483,7 +1488,9 @@ namespace selrebex.EXGRIDLib
 		public virtual void set_CellFont(int Item, object ColIndex, System.Drawing.Font pVal)
 		{
 			// Same Font-to-handle conversion as set_ItemFont.
-			WISInt(m_nHandle, 179, Item, ColIndex, (int)pVal.ToHfont());
+			IntPtr hFont = pVal.ToHfont();
+			WISInt(m_nHandle, 179, Item, ColIndex, (int)hFont);
+			DeleteObject(hFont);
 		}
 
 		/// <summary>

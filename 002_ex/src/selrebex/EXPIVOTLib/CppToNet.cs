@@ -30,6 +30,8 @@ namespace selrebex.EXPIVOTLib
 		}
 		[DllImport("expivot.net", EntryPoint = "FAPSVar")]
 		private static extern int FAPSVar(System.IntPtr Handle, int ID, object Value);
+		[DllImport("gdi32.dll")]
+		internal static extern bool DeleteObject(System.IntPtr hObject);
 		private void FAPSInt(System.IntPtr Handle ,int ID, int newValue)
 		{
 			FAPSVar(Handle, ID, newValue);
@@ -77,7 +79,7 @@ namespace selrebex.EXPIVOTLib
 			get {  return System.Drawing.Font.FromHfont( (System.IntPtr)FAPGInt(m_nHandle, 8));  } 
 			// A null Font throws NullReferenceException here before anything reaches the native
 			// side.
-			set { FAPSInt(m_nHandle, 8, (int)(System.IntPtr)value.ToHfont()); }
+			set { System.IntPtr hFont = value.ToHfont(); FAPSInt(m_nHandle, 8, (int)hFont); DeleteObject(hFont); }
 		}
 		[System.ComponentModel.Description("Specifies the element's background color."), System.ComponentModel.DefaultValue(0), System.ComponentModel.Category("Appearance"), System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Visible)] public virtual System.Drawing.Color BackColor { 
 			// Colours are stored in OLE form. ColorTranslator.ToOle turns a known system colour
@@ -277,7 +279,7 @@ namespace selrebex.EXPIVOTLib
 		}
 		[System.ComponentModel.Description("Retrieves or sets the text's font."), System.ComponentModel.Category("ConditionalAppearance"), System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Visible)] public virtual System.Drawing.Font Font { 
 			get {  return System.Drawing.Font.FromHfont( (System.IntPtr)FCAPGInt(m_nHandle, 8));  } 
-			set { FCAPSInt(m_nHandle, 8, (int)(System.IntPtr)value.ToHfont()); }
+			set { System.IntPtr hFont = value.ToHfont(); FCAPSInt(m_nHandle, 8, (int)hFont); FormatAppearance.DeleteObject(hFont); }
 		}
 		[System.ComponentModel.Description("Specifies the element's background color."), System.ComponentModel.DefaultValue(0), System.ComponentModel.Category("ConditionalAppearance"), System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Visible)] public virtual System.Drawing.Color BackColor { 
 			get {  return System.Drawing.ColorTranslator.FromOle(FCAPGInt(m_nHandle, 9));  } 

@@ -93,6 +93,9 @@ namespace selrebex.EXCONTEXTMENULib
 		[DllImport(netFile, EntryPoint = "PSInt2")]
 		private extern static void PSInt2(System.IntPtr Handle, DISPIDs ID, int Property, int Value);
 
+		[DllImport("gdi32.dll")]
+		private extern static bool DeleteObject(System.IntPtr hObject);
+
 		/// <summary>
 		/// Reads a scalar property through the variant call and converts it to int.
 		/// </summary>
@@ -552,9 +555,11 @@ namespace selrebex.EXCONTEXTMENULib
 			}
 			set
 			{
-				// A new HFONT is created on every set and handed to the engine as a 32-bit value;
-				// value must not be null.
-				PSVar(m_nHandle, DISPIDs.DISPID_FONT, 0, (int)value.ToHfont());
+				// A new HFONT is created on every set, handed to the engine as a 32-bit value and
+				// then deleted; value must not be null.
+				System.IntPtr hFont = value.ToHfont();
+				PSVar(m_nHandle, DISPIDs.DISPID_FONT, 0, (int)hFont);
+				DeleteObject(hFont);
 			}
 		}
 		
@@ -752,7 +757,9 @@ namespace selrebex.EXCONTEXTMENULib
 			{
 				// Same rules as Font: a null font throws, and the HFONT is passed as a 32-bit
 				// value.
-				PSInt(m_nHandle, DISPIDs.DISPID_TOOLTIPFONT, (int)value.ToHfont());
+				System.IntPtr hFont = value.ToHfont();
+				PSInt(m_nHandle, DISPIDs.DISPID_TOOLTIPFONT, (int)hFont);
+				DeleteObject(hFont);
 			}
 		}
 		/// <summary>
