@@ -1712,8 +1712,15 @@ namespace ex
                                 hRes = getMember(pObject, findInfo, out rgFoundMembers);
                                 if (hRes == null)
                                 {
-                                    pObject = ((System.Reflection.PropertyInfo)rgFoundMembers[0]).GetValue(pObject, null);
-                                    if (pObject != null)
+                                    try
+                                    {
+                                        pObject = ((System.Reflection.PropertyInfo)rgFoundMembers[0]).GetValue(pObject, null);
+                                    }
+                                    catch (System.Exception e)
+                                    {
+                                        hRes = e;
+                                    }
+                                    if (hRes == null && pObject != null)
                                     {
                                         findInfo.Name = "Item";
                                         findInfo.ParameterCount = lCount;
