@@ -21,10 +21,10 @@ namespace ex
             foreach (KeyValuePair<string, object> keyValue in vars)
                 this[keyValue.Key] = keyValue.Value;
 
-            // Keys are appended to Order again even if already present, so duplicates can
+            // Keys are appended to Order only if not already present, so no duplicates
             // accumulate.
             foreach ( string str in vars.Order )
-                if ( contains(str) )
+                if ( !Order.Contains(str) )
                     Order.Add(str);
 
 			// The source is emptied, so after merging its variables live only here.
