@@ -27,13 +27,14 @@ namespace selrebex
 				System.Windows.Forms.Design.IWindowsFormsEditorService editorService = (System.Windows.Forms.Design.IWindowsFormsEditorService) provider.GetService(typeof(System.Windows.Forms.Design.IWindowsFormsEditorService));
 				if (editorService != null && context.Instance != null)
 				{
+					System.Windows.Forms.Form designerForm = null;
 					try
 					{
                         // Cleared first so a Resize raised while the form is built does not
                         // forward to a stale designer.
                         DesignerHandle = IntPtr.Zero;
                     
-						System.Windows.Forms.Form designerForm = new System.Windows.Forms.Form();
+						designerForm = new System.Windows.Forms.Form();
                         designerForm.Size = new System.Drawing.Size(768, 512);
                         designerForm.Resize += new EventHandler(designerForm_Resize);
 
@@ -71,6 +72,7 @@ namespace selrebex
 						// matches by target and method.
 						designerForm.Resize -= new EventHandler(designerForm_Resize);
 
+  						designerForm.Dispose();
   						designerForm = null;
 						
 						DesignerHandle = IntPtr.Zero;
@@ -78,8 +80,13 @@ namespace selrebex
 					catch (Exception)
 					{
 						// Any failure, including a missing newDesigner method, makes the edit
-						// return null instead of the original value.
-						return null;
+						// return the original value.
+						return value;
+					}
+					finally
+					{
+						if (designerForm != null)
+							designerForm.Dispose();
 					}
 				}
 				return ret;
