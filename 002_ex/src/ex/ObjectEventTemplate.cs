@@ -280,9 +280,9 @@ namespace ex
           EventInfo[] rgEvenets = clsObject.GetEvents();
           foreach (EventInfo s in rgEvenets)
           {
-            // Only events whose delegate type is a nested type are collected; others can never be
-            // handled by a template.
-            if (s.EventHandlerType.IsNested)
+            // Every event with a delegate type is collected, whether that type is nested or
+            // top-level.
+            if (s.EventHandlerType != null)
             {
               HandleEvent ev = new HandleEvent();
               if (ev != null)

@@ -569,9 +569,9 @@ namespace ex
 
 					foreach (EventInfo evt in events)
 					{
-						// Only events whose handler type is nested in another type are collected;
-						// other events cannot be bound by a handle block.
-						if (evt.EventHandlerType.IsNested)
+						// Every event with a handler type is collected, whether that type is
+						// nested or top-level.
+						if (evt.EventHandlerType != null)
 						{
 							HandleEvent hd = new HandleEvent();
 							if (hd != null)
