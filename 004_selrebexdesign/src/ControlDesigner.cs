@@ -124,6 +124,8 @@ namespace selrebex.design
 						if ( type != null )
 						{
 							Form form =  new Form();
+							try
+							{
 							form.Size = new Size( 768, 512 );
 							form.FormBorderStyle = FormBorderStyle.FixedSingle;
 							form.Text = "http://www.vendor.example - Visual Design page";
@@ -147,6 +149,11 @@ namespace selrebex.design
 									form.ShowDialog();
 									RaiseComponentChanged(visualDesign, null, null);
 								}
+							}
+							}
+							finally
+							{
+								form.Dispose();
 							}
 							form = null;
 						}
