@@ -108,8 +108,8 @@ namespace LorveVio.DatabaseHelper
         }
 
         /// <summary>
-        /// Loads every contact with no filter or order. Unlike GetById, each column is read with
-        /// GetString and no null check.
+        /// Loads every contact with no filter or order. As in GetById, NULL columns come back as
+        /// empty strings.
         /// </summary>
         public static List<AddGivenModel> GetAll()
         {
@@ -129,11 +129,11 @@ namespace LorveVio.DatabaseHelper
                     {
                         AddGivenModel item = new AddGivenModel
                         {
-                            Id = reader.GetString(reader.GetOrdinal("ID")),
-                            SName = reader.GetString(reader.GetOrdinal("sname")),
-                            SAddress = reader.GetString(reader.GetOrdinal("saddress")),
-                            Ph1 = reader.GetString(reader.GetOrdinal("ph1")),
-                            Ph2 = reader.GetString(reader.GetOrdinal("ph2"))
+                            Id = reader.IsDBNull(reader.GetOrdinal("ID")) ? "" : reader.GetString(reader.GetOrdinal("ID")),
+                            SName = reader.IsDBNull(reader.GetOrdinal("sname")) ? "" : reader.GetString(reader.GetOrdinal("sname")),
+                            SAddress = reader.IsDBNull(reader.GetOrdinal("saddress")) ? "" : reader.GetString(reader.GetOrdinal("saddress")),
+                            Ph1 = reader.IsDBNull(reader.GetOrdinal("ph1")) ? "" : reader.GetString(reader.GetOrdinal("ph1")),
+                            Ph2 = reader.IsDBNull(reader.GetOrdinal("ph2")) ? "" : reader.GetString(reader.GetOrdinal("ph2"))
                         };
 
                         groups.Add(item);

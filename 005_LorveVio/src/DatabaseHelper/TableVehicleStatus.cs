@@ -101,7 +101,7 @@ namespace LorveVio.DatabaseHelper
                     VehicleStatusModel obj = new VehicleStatusModel
                     {
                         Id = reader.GetInt32(reader.GetOrdinal("ID")),
-                        Sname = reader.GetString(reader.GetOrdinal("sname"))
+                        Sname = reader.IsDBNull(reader.GetOrdinal("sname")) ? string.Empty : reader.GetString(reader.GetOrdinal("sname"))
                     };
                     list.Add(obj);
                 }
