@@ -79,13 +79,13 @@ namespace LorveVio.DatabaseHelper
                 cmd.Parameters.AddWithValue("@rasanno", Group.Rasanno);
                 cmd.Parameters.AddWithValue("@uniqueid", Group.Uniqueid);
                 cmd.Parameters.AddWithValue("@email", Group.Email);
-                cmd.Parameters.AddWithValue("@dob", Group.Dob);
+                cmd.Parameters.AddWithValue("@dob", Group.Dob == DateTime.MinValue ? (object)DBNull.Value : Group.Dob);
                 cmd.Parameters.AddWithValue("@ifsc", Group.Ifsc);
                 cmd.Parameters.AddWithValue("@since", Group.Since);
                 cmd.Parameters.AddWithValue("@anote", Group.Anote);
                 cmd.Parameters.AddWithValue("@mother", Group.Mother);
                 cmd.Parameters.AddWithValue("@spouse", Group.Spouse);
-                cmd.Parameters.AddWithValue("@edate", Group.Edate);
+                cmd.Parameters.AddWithValue("@edate", Group.Edate == DateTime.MinValue ? (object)DBNull.Value : Group.Edate);
                 cmd.Parameters.AddWithValue("@userid", Group.Userid);
                 cmd.Parameters.AddWithValue("@blacklist", Group.Blacklist);
                 cmd.Parameters.AddWithValue("@location", Group.Location);

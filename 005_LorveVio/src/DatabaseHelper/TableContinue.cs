@@ -63,14 +63,14 @@ namespace LorveVio.DatabaseHelper
                     command.Parameters.AddWithValue("@FrmVch", Cashid);
                     command.Parameters.AddWithValue("@narration", $"Being Continue Interest of {Acname}");
                     command.Parameters.AddWithValue("@id", Group.Id);
-                    command.Parameters.AddWithValue("@cdate", Group.Cdate);
+                    command.Parameters.AddWithValue("@cdate", Group.Cdate == DateTime.MinValue ? (object)DBNull.Value : Group.Cdate);
                     command.Parameters.AddWithValue("@acno", Group.Acno);
                     command.Parameters.AddWithValue("@cmonth", Group.Cmonth);
-                    command.Parameters.AddWithValue("@emidt", Group.Emidt);
+                    command.Parameters.AddWithValue("@emidt", Group.Emidt == DateTime.MinValue ? (object)DBNull.Value : Group.Emidt);
                     command.Parameters.AddWithValue("@cnote", Group.Cnote);
                     command.Parameters.AddWithValue("@mode", Group.Mode);
                     command.Parameters.AddWithValue("@Amount", Group.Amount);
-                    command.Parameters.AddWithValue("@edate", Group.Edate);
+                    command.Parameters.AddWithValue("@edate", Group.Edate == DateTime.MinValue ? (object)DBNull.Value : Group.Edate);
                     command.Parameters.AddWithValue("@userid", Group.Userid);
                     connection.Open();
                     result = command.ExecuteNonQuery();

@@ -34,10 +34,10 @@ namespace LorveVio.DatabaseHelper
                 // Server ignores parameters that the text does not use.
                 cmd.Parameters.AddWithValue("@id", DuserDefine.Id);
                 cmd.Parameters.AddWithValue("@uid", DuserDefine.UId);
-                cmd.Parameters.AddWithValue("@udate", DuserDefine.UDate);
+                cmd.Parameters.AddWithValue("@udate", DuserDefine.UDate == DateTime.MinValue ? (object)DBNull.Value : DuserDefine.UDate);
                 cmd.Parameters.AddWithValue("@udnote", DuserDefine.Note);
                 cmd.Parameters.AddWithValue("@acno", DuserDefine.Acno);
-                cmd.Parameters.AddWithValue("@edate", DuserDefine.EditDate);
+                cmd.Parameters.AddWithValue("@edate", DuserDefine.EditDate == DateTime.MinValue ? (object)DBNull.Value : DuserDefine.EditDate);
                 cmd.Parameters.AddWithValue("@userid", DuserDefine.Userid);
 
                 conn.Open();
