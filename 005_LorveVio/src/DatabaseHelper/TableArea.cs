@@ -43,7 +43,7 @@ namespace LorveVio.DatabaseHelper
                     // in both statements.
                     command.Parameters.AddWithValue("@id", Group.Id);
                     command.Parameters.AddWithValue("@area", Group.Area);
-                    command.Parameters.AddWithValue("@pincode", Group.Pincode);
+                    command.Parameters.AddWithValue("@pincode", (object)Group.Pincode ?? System.DBNull.Value);
                    
                     connection.Open();
                     result = command.ExecuteNonQuery();
@@ -102,8 +102,8 @@ namespace LorveVio.DatabaseHelper
             }
         }
         /// <summary>
-        /// Unlike GetById, this reads without DBNull checks, so a NULL in any column throws while
-        /// reading.
+        /// Unlike GetById, this reads ID and area without DBNull checks, so a NULL in either throws
+        /// while reading; a NULL pincode stays null.
         /// </summary>
         public static List<AreaModel> GetAll()
         {
@@ -122,7 +122,7 @@ namespace LorveVio.DatabaseHelper
                         {
                             Id = reader.GetString(reader.GetOrdinal("ID")),
                             Area = reader.GetString(reader.GetOrdinal("area")),
-                            Pincode = reader.GetString(reader.GetOrdinal("pincode"))
+                            Pincode = reader.IsDBNull(reader.GetOrdinal("pincode")) ? null : reader.GetString(reader.GetOrdinal("pincode"))
                         };
                         Group.Add(getvalue);
                     }
