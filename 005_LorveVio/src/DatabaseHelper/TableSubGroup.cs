@@ -15,8 +15,8 @@ namespace LorveVio.DatabaseHelper
     {
         
         /// <summary>
-        /// Unlike the other tables, errors are caught and written to the console, so a failed
-        /// insert or update returns 0, just like an update that matched no row.
+        /// Errors are written to the console and then passed on to the caller, so a returned 0
+        /// means an update that matched no row.
         /// </summary>
         public static int SaveUpdate(SubGroupModel Group, Boolean IsInsert)
         {
@@ -45,11 +45,13 @@ namespace LorveVio.DatabaseHelper
             {
                 // Handle SQL-specific errors (e.g., connection issues, query errors)
                 Console.WriteLine("SQL Error: " + ex.Message);                
+                throw;
             }
             catch (Exception ex)
             {
                 // Handle other potential errors
                 Console.WriteLine("General Error: " + ex.Message);
+                throw;
             }
             return RecordSaved;
         }
@@ -87,9 +89,9 @@ namespace LorveVio.DatabaseHelper
         }
 
         /// <summary>
-        /// Returns null when no row matches or when the query fails. A NULL sname or fgroup makes
-        /// GetString or GetInt32 throw; the catch then returns null instead of a partly filled
-        /// group.
+        /// Returns null when no row matches. A NULL sname or fgroup makes GetString or GetInt32
+        /// throw; errors are written to the console and then passed on to the caller instead of
+        /// returning a partly filled group.
         /// </summary>
         public static SubGroupModel GetById(int id)
         {
@@ -121,18 +123,19 @@ namespace LorveVio.DatabaseHelper
             {
                 // Handle SQL-specific errors (e.g., connection issues, query errors)
                 Console.WriteLine("SQL Error: " + ex.Message);               
+                throw;
             }
             catch (Exception ex)
             {
                 // Handle other potential errors
                 Console.WriteLine("General Error: " + ex.Message);
+                throw;
             }
             return group;
         }
 
         /// <summary>
-        /// There is no try/catch here, so database errors and NULL columns throw to the caller,
-        /// unlike GetById.
+        /// There is no try/catch here, so database errors and NULL columns throw to the caller.
         /// </summary>
         public static List<SubGroupModel> GetAll()
         {
