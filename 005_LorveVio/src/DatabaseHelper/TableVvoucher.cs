@@ -52,11 +52,10 @@ namespace LorveVio.DatabaseHelper
                         else
                         {
                             // With a series code, only vouchers of this mode whose number starts
-                            // with the code are read, and only the three characters after the code
+                            // with the code are read, and all the characters after the code
                             // are taken as the counter. For example, code "CH" and "CH007" give 7,
-                            // so the next number is "CH8"; a counter of four or more digits is cut
-                            // to its first three.
-                            lastno = DataAccess.GetSingleRecord($"SELECT Try_Cast(MAX(CAST(SUBSTRING(vchno, LEN('{scode.Replace("'", "''")}') + 1, 3) AS BIGINT)) AS CHAR(40) ) FROM vvoucher WHERE vchno LIKE '{scode.Replace("'", "''")}%' AND vdate BETWEEN '{DataAccess.Companydtfrom.ToString("yyyy/MM/dd")}' AND '{DataAccess.Companydtto.ToString("yyyy/MM/dd")}' AND mode = '{Group.Mode?.Replace("'", "''")}'");
+                            // so the next number is "CH8"; a counter of any length is read whole.
+                            lastno = DataAccess.GetSingleRecord($"SELECT Try_Cast(MAX(CAST(SUBSTRING(vchno, LEN('{scode.Replace("'", "''")}') + 1, LEN(vchno)) AS BIGINT)) AS CHAR(40) ) FROM vvoucher WHERE vchno LIKE '{scode.Replace("'", "''")}%' AND vdate BETWEEN '{DataAccess.Companydtfrom.ToString("yyyy/MM/dd")}' AND '{DataAccess.Companydtto.ToString("yyyy/MM/dd")}' AND mode = '{Group.Mode?.Replace("'", "''")}'");
                         }
 
                         if (!string.IsNullOrEmpty(lastno))
