@@ -19,13 +19,12 @@ public class CustomProgressBar : ProgressBar
 
     protected override void OnPaint(PaintEventArgs e)
     {
-        // A Tag set by the caller is shown as the label; only a null Tag gets the percentage text.
-        if (this.Tag == null)
-            Tag = $"{checked((int)Math.Round(((double)Value / (double)Maximum) * 100.0))}%";
-        System.Drawing.Rectangle rec = e.ClipRectangle;
+        System.Drawing.Rectangle rec = ClientRectangle;
         var width = (double)rec.Width;
-        double num = (double)Value / (double)Maximum;
-        // The fill is inset 2 pixels on each side, so a 200-pixel clip at Value 50 of 100 gives
+        double num = Maximum > Minimum ? (double)(Value - Minimum) / (double)(Maximum - Minimum) : 1.0;
+        // A Tag set by the caller is shown as the label; only a null Tag gets the percentage text.
+        string label = this.Tag != null ? $"{Tag}" : $"{checked((int)Math.Round(num * 100.0))}%";
+        // The fill is inset 2 pixels on each side, so a 200-pixel-wide control at Value 50 of 100 gives
         // 100 - 4 = 96.
         rec.Width = checked((int)Math.Round(width * num) - 4);
         if (ProgressBarRenderer.IsSupported)
@@ -38,14 +37,14 @@ public class CustomProgressBar : ProgressBar
 
         using (var font = new System.Drawing.Font(System.Drawing.FontFamily.GenericSerif, 10f))
         {
-            var size = e.Graphics.MeasureString($"{Tag}", font);
+            var size = e.Graphics.MeasureString(label, font);
             // Centres the text on the control, shifted 2 pixels down to line up with the inset
             // fill.
             var point = new System.Drawing.Point(
                 checked((int)(Math.Round((double)base.Width / 2.0 - (double)((float)size.Width / 2.0f))))
               , checked((int)(Math.Round((double)base.Height / 2.0 - (double)((float)size.Height / 2.0f) + 2.0)))
             );
-            e.Graphics.DrawString($"{Tag}", font, (System.Drawing.Brush)System.Drawing.Brushes.Black, point);
+            e.Graphics.DrawString(label, font, (System.Drawing.Brush)System.Drawing.Brushes.Black, point);
         }
     }
 }
