@@ -16,8 +16,11 @@ public partial class DAccount : Form
 
     private void TxtAname_Leave(object sender, EventArgs e)
     {
-        if (string.IsNullOrEmpty(CmbCompany.SelectedValue.ToString()))
+        if (string.IsNullOrEmpty(Conversions.ToString(CmbCompany.SelectedValue)))
+        {
             MessageBox.Show("Please Select Company");
+            return;
+        }
 
         string Query = "from account where aname = '@name' AND id <> '@id' AND ISNULL(COMPANY,0) = @cmpid";
         Query = Query.Replace("@name", SqlText("SP - " + TxtAname.Text));
@@ -86,10 +89,10 @@ public partial class DAccount : Form
                 Query = Query.Replace("@ptopay", NudTopay.Value.ToString());
                 Query = Query.Replace("@pcomm", NudSetComm.Value.ToString());
                 Query = Query.Replace("@id", SqlText(LblAcno.Text.ToString()));
-                Query = Query.Replace("@seller", SqlText(TxtSeller.Tag.ToString()));
-                Query = Query.Replace("@pdealer", SqlText(TxtPdealer.Tag.ToString()));
-                Query = Query.Replace("@poname", SqlText(TxtPOname.Tag.ToString()));
-                Query = Query.Replace("@pgname", SqlText(TxtPGname.Tag.ToString()));
+                Query = Query.Replace("@seller", SqlText(Conversions.ToString(TxtSeller.Tag)));
+                Query = Query.Replace("@pdealer", SqlText(Conversions.ToString(TxtPdealer.Tag)));
+                Query = Query.Replace("@poname", SqlText(Conversions.ToString(TxtPOname.Tag)));
+                Query = Query.Replace("@pgname", SqlText(Conversions.ToString(TxtPGname.Tag)));
                 DbConnectSqlClient.ExecuteQuery(Query, "");
                 Query = "UPDATE dealing SET sfname=@sfname,sfagdt='@sfdtag',sfinance=@sfinance,sag=@sag,sfag=@sfag,sfinamt=@sfinamt,payout=@payout,\r\n                            srate=@srate, sfitness=@sfitness, spermit=@spermit, sotherdoc=@sodoc, sowner='@sowner', sechallan=@sechallan,  storeceive=@storeceive, \r\n                            ssetcomm=@ssetcomm,\r\n                            sname='@sname', sdealer='@sdealer', sgname='@sgname',\r\n                            tpurchase=@tpurchase,tsale=@tsale,stransfer=@stransfer\r\n                            Where ID = '@id' ";
                 Query = Query.Replace("@sfname", Conversions.ToString(TxtSfname.Tag));
@@ -174,7 +177,7 @@ public partial class DAccount : Form
         var DT1 = DbConnectSqlClient.Getrecord(Conversions.ToString(SQLQuery));
         DT1.TableName = "VEHICLE";
         GroupBox1.Visible = false;
-        if (DT1.Columns.Count > 0)
+        if (DT1.Rows.Count > 0)
         {
             GroupBox1.Visible = true;
             foreach (DataRow DR in DT1.Rows)
@@ -196,8 +199,7 @@ public partial class DAccount : Form
                 LblVehicleNote.Text = DR["note1"].ToString();
                 LblModel.Text = DR["vname"].ToString() + " / " + DR["model"].ToString();
                 OwnerName.Text = ProjectFunction.ProperCase(Conversions.ToCharArrayRankOne(DR["aname"].ToString()));
-                if (LblVehicleNote.Text.Length == 0)
-                    GBVehicle.Visible = false;
+                GBVehicle.Visible = LblVehicleNote.Text.Length > 0;
             }
         }
     }
