@@ -44,7 +44,7 @@ namespace DaldeTo
         public static int ExecuteQuery(string query, string SavedMsg)
         {
             int ExecuteQuery1 = 0;
-            if (!string.IsNullOrEmpty(Conversions.ToString(My.MySettingsProperty.Settings.ServerString.Length)))
+            if (!string.IsNullOrEmpty(My.MySettingsProperty.Settings.ServerString))
             {
                 if (!(dbconnected && !string.IsNullOrEmpty(query)))
                     return ExecuteQuery1;
@@ -60,7 +60,7 @@ namespace DaldeTo
                     // ExecuteNonQuery gives -1 for such statements.
                     if (query.ToUpper().Contains("TRUNCATE", StringComparison.CurrentCultureIgnoreCase))
                         IDSet = false;
-                    if (query.ToUpper().Contains("CREATE", StringComparison.CurrentCultureIgnoreCase))
+                    if (query.TrimStart().StartsWith("CREATE", StringComparison.CurrentCultureIgnoreCase))
                         IDSet = false;
 
                     if (IDSet)
@@ -68,7 +68,7 @@ namespace DaldeTo
                         // The identity is read on the same open connection right after the
                         // command. A NULL result is stored as "0", so callers always get a numeric
                         // string in DbLastID.
-                        objCommand.CommandText = "select SCOPE_IDENTITY()";
+                        objCommand.CommandText = "select @@IDENTITY";
                         object res = objCommand.ExecuteScalar();
                         if (Information.IsDBNull(res))
                             DbLastID = Conversions.ToString(0);
@@ -226,7 +226,7 @@ namespace DaldeTo
         public static bool DoesFieldExist(string tblName, string fldName, string Datatype)
         {
             bool ReturnVal;
-            var MyConnection = new SqlConnection(My.MySettingsProperty.Settings.ServerString);
+            using var MyConnection = new SqlConnection(My.MySettingsProperty.Settings.ServerString);
             MyConnection.Open();
             var dt = new DataTable();
             string SqlQry = @"SELECT * from
@@ -276,7 +276,7 @@ namespace DaldeTo
         /// </summary>
         public static bool DropColomn(string tblName, string fldName)
         {
-            var MyConnection = new SqlConnection(My.MySettingsProperty.Settings.ServerString);
+            using var MyConnection = new SqlConnection(My.MySettingsProperty.Settings.ServerString);
             MyConnection.Open();
             var dt = new DataTable();
             string SqlQry = @"SELECT * from
@@ -309,7 +309,7 @@ namespace DaldeTo
                 string Tname;
                 // The fourth restriction limits the list to base tables, so views are never
                 // emptied.
-                DataTable schemaTable = MyConnection.GetSchema("Tables", new string[] { null, null, null, "Table" });
+                DataTable schemaTable = MyConnection.GetSchema("Tables", new string[] { null, null, null, "BASE TABLE" });
                 for (int N = 0, loopTo = schemaTable.Rows.Count - 1; N <= loopTo; N++)
                 {
                     Tname = schemaTable.Rows[N][2].ToString();
@@ -320,12 +320,13 @@ namespace DaldeTo
                     }
                     else
                     {
-                        string SqlQry = "Delete * from " + Tname;
+                        string SqlQry = "Delete from " + Tname;
                         var cmd = new SqlCommand(SqlQry, MyConnection);
-                        cmd.ExecuteReader();
-                        SqlQry = "ALTER TABLE " + Tname + " ALTER COLUMN ID COUNTER(1,1)";
+                        cmd.ExecuteNonQuery();
+                        SqlQry = "IF OBJECTPROPERTY(OBJECT_ID(@table), 'TableHasIdentity') = 1 DBCC CHECKIDENT (@table, RESEED, 0)";
                         var cmd1 = new SqlCommand(SqlQry, MyConnection);
-                        cmd1.ExecuteReader();
+                        cmd1.Parameters.AddWithValue("@table", Tname);
+                        cmd1.ExecuteNonQuery();
                     }
                 }
 
@@ -491,7 +492,7 @@ namespace DaldeTo
         /// </summary>
         public static string SendPostRequest(string url, string jsonData, string contentType)
         {
-            var client = new System.Net.Http.HttpClient
+            using var client = new System.Net.Http.HttpClient
             {
                 BaseAddress = new Uri(url)
             };
@@ -505,7 +506,7 @@ namespace DaldeTo
 
             try
             {
-                var response = client.SendAsync(request).Result;
+                using var response = client.SendAsync(request).Result;
                 var resultTask = response.Content.ReadAsStringAsync();
                 return resultTask.Result;
             }
@@ -519,18 +520,19 @@ namespace DaldeTo
         {
             var connection = new SqlConnection(Mycon);
             connection.Open();
+            var transaction = connection.BeginTransaction();
             string MissingTables = "";
 
             try
             {
                 // Create a command to truncate the target table
-                using (var truncateCmd = new SqlCommand("TRUNCATE Table " + TableName, connection))
+                using (var truncateCmd = new SqlCommand("TRUNCATE Table " + TableName, connection, transaction))
                 {
                     truncateCmd.ExecuteNonQuery();
                 }
 
                 // Create a bulk copy object and set the destination table name
-                using (var bulkCopy = new SqlBulkCopy(connection))
+                using (var bulkCopy = new SqlBulkCopy(connection, SqlBulkCopyOptions.Default, transaction))
                 {
                     bulkCopy.DestinationTableName = TableName;
 
@@ -547,7 +549,7 @@ namespace DaldeTo
                         // The last lookup query is kept so the error message can show which column
                         // check was running.
                         MissingTables = query;
-                        using (var cmd = new SqlCommand(query, connection))
+                        using (var cmd = new SqlCommand(query, connection, transaction))
                         {
                             cmd.CommandTimeout = 0;
                             PDt.Load(cmd.ExecuteReader());
@@ -572,10 +574,13 @@ namespace DaldeTo
                     // Perform the bulk copy operation
                     bulkCopy.WriteToServer(dt);
                     bulkCopy.Close();
+                    transaction.Commit();
                 }
             }
             catch (Exception ex)
             {
+                if (transaction.Connection != null)
+                    transaction.Rollback();
                 MessageBox.Show(TableName + " - " + ex.Message + MissingTables);
             }
             connection.Close();
@@ -607,7 +612,7 @@ namespace DaldeTo
             string connectionString = SqlConnectionString;
 
             // Initialize the sql server database file and command
-            SqlConnection dbConnection = new SqlConnection(connectionString);
+            using SqlConnection dbConnection = new SqlConnection(connectionString);
 
             // Initialize the Destination Database file
             SqlCommand sDatabaseCreator;
@@ -638,7 +643,7 @@ namespace DaldeTo
         /// </summary>
         public static string SendGetRequest(string url)
         {
-            var client = new System.Net.Http.HttpClient
+            using var client = new System.Net.Http.HttpClient
             {
                 BaseAddress = new Uri(url)
             };
@@ -647,7 +652,7 @@ namespace DaldeTo
 
             try
             {
-                var response = client.SendAsync(request).Result;
+                using var response = client.SendAsync(request).Result;
                 var resultTask = response.Content.ReadAsStringAsync();
                 return resultTask.Result;
             }

@@ -33,7 +33,7 @@ namespace SqlServerStandIn
         readonly object gate = new object();
         readonly SqliteConnection connection;
         readonly sqlite3 db;
-        object scopeIdentity;
+        object scopeIdentity, lastIdentity; // lastIdentity: @@IDENTITY, kept across batches
 
         public Engine(string file)
         {
@@ -57,6 +57,7 @@ namespace SqlServerStandIn
         {
             connection.CreateFunction("getdate", () => DateTime.Now.ToString(DateFormat, Inv), false);
             connection.CreateFunction("scope_identity", () => scopeIdentity, false);
+            connection.CreateFunction("last_identity", () => lastIdentity, false);
             connection.CreateFunction<object, object, object, object>("datediff", (part, a, b) => DateDiff(Str(part), a, b), true);
             connection.CreateFunction<object, object, object, object>("tcast", (v, type, tr) => Cast(N(v), Str(type), Convert.ToInt64(tr) != 0), true);
             connection.CreateFunction<object>("tconvert", args => ConvertStyle(Str(args[0]), N(args[1]), args.Length > 2 ? N(args[2]) : null), true);
@@ -285,7 +286,7 @@ namespace SqlServerStandIn
                 if (cmd == 0xC3 && changes > 0 && tables.Count > 0 && Scalar(
                         "SELECT count(*) FROM sqlite_master WHERE type = 'table' AND name = $t COLLATE NOCASE AND sql LIKE '%AUTOINCREMENT%'",
                         ("$t", tables[0])) is long isIdentity && isIdentity > 0)
-                    scopeIdentity = raw.sqlite3_last_insert_rowid(db);
+                    scopeIdentity = lastIdentity = raw.sqlite3_last_insert_rowid(db);
                 w.Done(token, more | TdsWriter.DoneCount, cmd, changes);
                 return;
             }

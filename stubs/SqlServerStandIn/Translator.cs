@@ -188,7 +188,7 @@ namespace SqlServerStandIn
                     }
                     if (Functions.TryGetValue(u, out var fn)) { sb.Append(fn); continue; }
                 }
-                sb.Append(k.Text);
+                sb.Append(k.Is("@@IDENTITY") ? "last_identity()" : k.Text);
             }
             return sb.ToString();
         }
