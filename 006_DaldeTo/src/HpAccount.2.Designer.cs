@@ -52,7 +52,7 @@ namespace DaldeTo
                 columns.Add(Conversions.ToString(i)).Visible = false;
                 i = checked(i + 1);
             }
-            while (i <= 36);
+            while (i <= 40);
 
             columns = null;
 
@@ -170,7 +170,10 @@ namespace DaldeTo
                         itms.set_CellPictureHeight(itm, 3, 180);
                         itms.set_CellPictureWidth(itm, 3, 120);
                         itms.set_CellPicture(itm, 3, itms.get_CellToolTip(itm, 3));
-                        itms.set_CellPicture(itm, 3, ProjectFunction.IPDH.GetIPictureDisp(Image.FromFile(imgPath)));
+                        using (var img = Image.FromFile(imgPath))
+                        {
+                            itms.set_CellPicture(itm, 3, ProjectFunction.IPDH.GetIPictureDisp(img));
+                        }
                         itms.set_CellHAlignment(itm, 3, AlignmentEnum.CenterAlignment);
                     }
 
@@ -245,13 +248,13 @@ namespace DaldeTo
                     itms.set_CellValueFormat(itm, 34, ValueFormatEnum.exHTML);
                     itms.set_CellValue(itm, 35, dr["village"].ToString());
 
-                    itms.set_CellValue(itm, 32, "<b>DOB :</b>");
-                    itms.set_CellValueFormat(itm, 32, ValueFormatEnum.exHTML);
-                    itms.set_CellValue(itm, 33, dr["dob"].ToString());
+                    itms.set_CellValue(itm, 36, "<b>DOB :</b>");
+                    itms.set_CellValueFormat(itm, 36, ValueFormatEnum.exHTML);
+                    itms.set_CellValue(itm, 37, dr["dob"].ToString());
 
-                    itms.set_CellValue(itm, 32, "<b>Email :</b>");
-                    itms.set_CellValueFormat(itm, 32, ValueFormatEnum.exHTML);
-                    itms.set_CellValue(itm, 33, dr["email"].ToString());
+                    itms.set_CellValue(itm, 38, "<b>Email :</b>");
+                    itms.set_CellValueFormat(itm, 38, ValueFormatEnum.exHTML);
+                    itms.set_CellValue(itm, 39, dr["email"].ToString());
 
                     itms = null;
                 }
@@ -284,7 +287,10 @@ namespace DaldeTo
                         itms.set_CellPictureHeight(itm, 3, 180);
                         itms.set_CellPictureWidth(itm, 3, 120);
                         itms.set_CellPicture(itm, 3, itms.get_CellToolTip(itm, 3));
-                        itms.set_CellPicture(itm, 3, ProjectFunction.IPDH.GetIPictureDisp(Image.FromFile(imgPath)));
+                        using (var img = Image.FromFile(imgPath))
+                        {
+                            itms.set_CellPicture(itm, 3, ProjectFunction.IPDH.GetIPictureDisp(img));
+                        }
                         itms.set_CellHAlignment(itm, 3, AlignmentEnum.CenterAlignment);
                     }
                     itms.set_CellValue(itm, 4, "<b>House No.:</b>");
@@ -353,17 +359,14 @@ namespace DaldeTo
                     itms.set_CellValueFormat(itm, 34, ValueFormatEnum.exHTML);
                     itms.set_CellValue(itm, 35, dr["village"].ToString());
 
-                    itms.set_CellValue(itm, 34, "<b>Dealer :</b>");
-                    itms.set_CellValueFormat(itm, 34, ValueFormatEnum.exHTML);
-                    itms.set_CellValue(itm, 35, LblDealer.Text);
+                    itms.set_CellValue(itm, 36, "<b>Dealer :</b>");
+                    itms.set_CellValueFormat(itm, 36, ValueFormatEnum.exHTML);
+                    itms.set_CellValue(itm, 37, LblDealer.Text);
 
-                    itms.set_CellValue(itm, 32, "<b>DOB :</b>");
-                    itms.set_CellValueFormat(itm, 32, ValueFormatEnum.exHTML);
-                    itms.set_CellValue(itm, 33, dr["dob"].ToString());
-
-                    itms.set_CellValue(itm, 32, "<b>Email :</b>");
-                    itms.set_CellValueFormat(itm, 32, ValueFormatEnum.exHTML);
-                    itms.set_CellValue(itm, 33, dr["email"].ToString());
+                    itms.set_CellValue(itm, 38, "<b>DOB :</b>");
+                    itms.set_CellValueFormat(itm, 38, ValueFormatEnum.exHTML);
+                    itms.set_CellValue(itm, 39, dr["dob"].ToString() + "      /      <b>Email :  </b>" + dr["email"].ToString());
+                    itms.set_CellValueFormat(itm, 39, ValueFormatEnum.exHTML);
 
                     itms = null;
                 }
@@ -397,7 +400,10 @@ namespace DaldeTo
                         itms.set_CellPictureHeight(itm, 3, 180);
                         itms.set_CellPictureWidth(itm, 3, 120);
                         itms.set_CellPicture(itm, 3, itms.get_CellToolTip(itm, 3));
-                        itms.set_CellPicture(itm, 3, ProjectFunction.IPDH.GetIPictureDisp(Image.FromFile(imgPath)));
+                        using (var img = Image.FromFile(imgPath))
+                        {
+                            itms.set_CellPicture(itm, 3, ProjectFunction.IPDH.GetIPictureDisp(img));
+                        }
                         itms.set_CellHAlignment(itm, 3, AlignmentEnum.CenterAlignment);
                     }
 
@@ -467,13 +473,13 @@ namespace DaldeTo
                     itms.set_CellValueFormat(itm, 34, ValueFormatEnum.exHTML);
                     itms.set_CellValue(itm, 35, dr["village"].ToString());
 
-                    itms.set_CellValue(itm, 32, "<b>DOB :</b>");
-                    itms.set_CellValueFormat(itm, 32, ValueFormatEnum.exHTML);
-                    itms.set_CellValue(itm, 33, dr["dob"].ToString());
+                    itms.set_CellValue(itm, 36, "<b>DOB :</b>");
+                    itms.set_CellValueFormat(itm, 36, ValueFormatEnum.exHTML);
+                    itms.set_CellValue(itm, 37, dr["dob"].ToString());
 
-                    itms.set_CellValue(itm, 32, "<b>Email :</b>");
-                    itms.set_CellValueFormat(itm, 32, ValueFormatEnum.exHTML);
-                    itms.set_CellValue(itm, 33, dr["email"].ToString());
+                    itms.set_CellValue(itm, 38, "<b>Email :</b>");
+                    itms.set_CellValueFormat(itm, 38, ValueFormatEnum.exHTML);
+                    itms.set_CellValue(itm, 39, dr["email"].ToString());
 
                     itms = null;
                 }
@@ -506,7 +512,10 @@ namespace DaldeTo
                         itms.set_CellPictureHeight(itm, 3, 180);
                         itms.set_CellPictureWidth(itm, 3, 120);
                         itms.set_CellPicture(itm, 3, itms.get_CellToolTip(itm, 3));
-                        itms.set_CellPicture(itm, 3, ProjectFunction.IPDH.GetIPictureDisp(Image.FromFile(imgPath)));
+                        using (var img = Image.FromFile(imgPath))
+                        {
+                            itms.set_CellPicture(itm, 3, ProjectFunction.IPDH.GetIPictureDisp(img));
+                        }
                         itms.set_CellHAlignment(itm, 3, AlignmentEnum.CenterAlignment);
                     }
 
@@ -576,13 +585,13 @@ namespace DaldeTo
                     itms.set_CellValueFormat(itm, 34, ValueFormatEnum.exHTML);
                     itms.set_CellValue(itm, 35, dr["village"].ToString());
 
-                    itms.set_CellValue(itm, 32, "<b>DOB :</b>");
-                    itms.set_CellValueFormat(itm, 32, ValueFormatEnum.exHTML);
-                    itms.set_CellValue(itm, 33, dr["dob"].ToString());
+                    itms.set_CellValue(itm, 36, "<b>DOB :</b>");
+                    itms.set_CellValueFormat(itm, 36, ValueFormatEnum.exHTML);
+                    itms.set_CellValue(itm, 37, dr["dob"].ToString());
 
-                    itms.set_CellValue(itm, 32, "<b>Email :</b>");
-                    itms.set_CellValueFormat(itm, 32, ValueFormatEnum.exHTML);
-                    itms.set_CellValue(itm, 33, dr["email"].ToString());
+                    itms.set_CellValue(itm, 38, "<b>Email :</b>");
+                    itms.set_CellValueFormat(itm, 38, ValueFormatEnum.exHTML);
+                    itms.set_CellValue(itm, 39, dr["email"].ToString());
 
                     itms = null;
                 }
