@@ -60,6 +60,7 @@ namespace DaldeTo
                             else
                             {
                                 DbConnectSqlClient.UserRole.ErrorMsg();
+                                BtnSave.Enabled = true;
                                 return;
                             }
                         }
