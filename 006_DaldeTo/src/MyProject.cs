@@ -31,9 +31,10 @@ namespace DaldeTo {
             // /K leaves the console open after the command, and /C closes it.
             processInfo.Arguments = " " + (permanent == true ? "/K" : "/C") + " " + command + " " + arguments;
             processInfo.FileName = "cmd.exe";
-            var process = new Process();
-            process.StartInfo = processInfo;
-            process.Start();
+            using (var process = new Process()) {
+                process.StartInfo = processInfo;
+                process.Start();
+            }
         }
 
         public string GetUNCPath(string SharePath) {
@@ -49,7 +50,7 @@ namespace DaldeTo {
                     strServerShare = StrArr[i] + "\\\\";
                 }
                 else {
-                    strServerShare = strServerShare + StrArr[i] + "\\\\";
+                    strServerShare = strServerShare + (strServerShare.EndsWith("\\\\") ? "" : "\\\\") + StrArr[i];
                 }
 
                 strLocalURL = GetShareName(strServerShare);
@@ -72,11 +73,13 @@ namespace DaldeTo {
 
         public string GetShareName(string FolderPath) {
             string functionReturnValue = string.Empty;
-            var ObjMngmnt = new System.Management.ManagementObjectSearcher("select * from win32_share WHERE Path = '" + (FolderPath ?? string.Empty).Replace("'", "\\'") + "'");
-            foreach (System.Management.ManagementObject obj in ObjMngmnt.Get()) {
-                // If several shares match, the last one wins; if none match, the result stays
-                // empty.
-                functionReturnValue = obj["Name"].ToString();
+            using (var ObjMngmnt = new System.Management.ManagementObjectSearcher("select * from win32_share WHERE Path = '" + (FolderPath ?? string.Empty).Replace("'", "\\'") + "'"))
+            using (var results = ObjMngmnt.Get()) {
+                foreach (System.Management.ManagementObject obj in results) {
+                    // If several shares match, the last one wins; if none match, the result stays
+                    // empty.
+                    functionReturnValue = obj["Name"].ToString();
+                }
             }
 
             return functionReturnValue;
