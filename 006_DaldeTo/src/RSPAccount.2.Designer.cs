@@ -127,7 +127,7 @@ namespace DaldeTo
 				Vehicleinfo();
 				global::System.Threading.Tasks.Task.Run(delegate
 				{
-					Borrower();
+					Invoke(new global::System.Action(Borrower));
 				});
 			}
 		}
@@ -137,7 +137,7 @@ namespace DaldeTo
 			global::System.Collections.IEnumerator enumerator = default(global::System.Collections.IEnumerator);
 			checked
 			{
-				if (FinanceCal.GetDataSet.Tables["hirer"].Columns.Count > 0)
+				if (FinanceCal.GetDataSet.Tables["hirer"].Rows.Count > 0)
 				{
 					GroupBox1.Visible = true;
 					try
@@ -221,6 +221,10 @@ namespace DaldeTo
 							if (LblVehicleNote.Text.Length == 0)
 							{
 								GBVehicle.Visible = false;
+							}
+							else
+							{
+								GBVehicle.Visible = true;
 							}
 						}
 					}
