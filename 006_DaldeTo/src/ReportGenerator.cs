@@ -55,6 +55,7 @@ namespace DaldeTo
                     var W1 = Ctrl.Width;
                     var H1 = Ctrl.Height;
                     canvas.DrawRectangle(p, X1, Y1, W1, H1);
+                    p.Dispose();
                     // Children of an inner panel are placed relative to that panel's drawn corner,
                     // not the outer panel's.
                     PanelLabel(Ctrl, ref canvas, X1, Y1);
@@ -90,6 +91,7 @@ namespace DaldeTo
                             // label's box.
                             var s = new StringFormat { Alignment = StringAlignment.Center };
                             canvas.DrawString(a.Text, a.Font, Brushes.Black, rectF, s);
+                            s.Dispose();
                         }
                         else if (a.RightToLeft == RightToLeft.Yes)
                         {
@@ -98,6 +100,7 @@ namespace DaldeTo
                             var rectF = new RectangleF(_x, _y, w1, h1);
                             var s = new StringFormat(StringFormatFlags.DirectionRightToLeft);
                             canvas.DrawString(a.Text, a.Font, Brushes.Black, rectF, s);
+                            s.Dispose();
                         }
                         else
                         {
@@ -122,6 +125,7 @@ namespace DaldeTo
                             var rectF = new RectangleF(_x, _y, w1, h1);
                             var s = new StringFormat { Alignment = StringAlignment.Center };
                             canvas.DrawString(a.Text, a.Font, Brushes.Black, rectF, s);
+                            s.Dispose();
                         }
                         else if (a.RightToLeft == RightToLeft.Yes)
                         {
@@ -130,6 +134,7 @@ namespace DaldeTo
                             var rectF = new RectangleF(_x, _y, w1, h1);
                             var s = new StringFormat(StringFormatFlags.DirectionRightToLeft);
                             canvas.DrawString(a.Text, a.Font, Brushes.Black, rectF, s);
+                            s.Dispose();
                         }
                         else
                         {
