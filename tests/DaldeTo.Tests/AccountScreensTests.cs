@@ -84,6 +84,22 @@ namespace DaldeTo.Tests
         }
 
         [Fact]
+        public void AScreenSeenFirstIsRegisteredUnderItsNewWindowId()
+        {
+            string screen = Database.NewId();
+            DataAccess.USERID = 2;
+            try
+            {
+                DbConnectSqlClient.GetUserRole(2, screen);
+            }
+            finally
+            {
+                DataAccess.USERID = 0;
+            }
+            Assert.Equal(Database.Rows($"SELECT id FROM window WHERE wname = '{screen}'").Rows[0]["id"].ToString(), DbConnectSqlClient.DbLastID);
+        }
+
+        [Fact]
         public void AddressKeepsDeleteOffWhenNobodyIsSignedIn()
         {
             using var card = new Address(SeedPerson());

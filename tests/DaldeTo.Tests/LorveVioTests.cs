@@ -115,6 +115,37 @@ namespace DaldeTo.Tests
         }
 
         [Fact]
+        public void ListsReadRowsWithNullColumns()
+        {
+            string given = Database.NewId(), status = Database.NewId();
+            Database.Run($"INSERT INTO addgiven (id, sname) VALUES ('{given}', 'No phone'); INSERT INTO vehiclestatus (sname) VALUES ('{status}')");
+            int statusId = Convert.ToInt32(Row($"SELECT id FROM vehiclestatus WHERE sname = '{status}'")["id"]);
+            Database.Run($"UPDATE vehiclestatus SET sname = NULL WHERE id = {statusId}");
+            var area = new AreaModel { Area = Database.NewId(), Pincode = null };
+            try
+            {
+                Assert.Equal(1, TableArea.SaveUpdate(area, true));
+                Assert.Null(TableArea.GetAll().Single(a => a.Id == area.Id).Pincode);
+                Assert.Equal(("", ""), (TableAddGiven.GetAll().Single(g => g.Id == given).Ph1, TableVehicleStatus.GetAll().Single(s => s.Id == statusId).Sname));
+            }
+            finally
+            {
+                Database.Run($"DELETE FROM vehiclestatus WHERE id = {statusId}");
+            }
+        }
+
+        [Fact]
+        public void RecordsWithoutDatesAreSavedWithNoDate()
+        {
+            var address = new AddressModel { Aname = Database.NewId(), Mail = Database.NewId(), Uniqueid = Database.NewId() };
+            Assert.Equal(1, TableAddress.SaveUpdate(address, true));
+            Assert.Equal(DateTime.MinValue, TableAddress.GetById(address.Id).Dob);
+            var entry = new ContinueModel { Acno = NewAccount(Database.NewId()).Id, Mode = "CASH1", Amount = 500 };
+            Assert.Equal(1, TableContinue.SaveUpdate(entry, true));
+            Assert.Equal(DateTime.MinValue, TableContinue.GetById(entry.Id).Cdate);
+        }
+
+        [Fact]
         public void ContinueUpdatePostsItsReceiptAndDeleteRemovesBoth()
         {
             var account = NewAccount(Database.NewId());
@@ -257,6 +288,12 @@ namespace DaldeTo.Tests
                 TableVvoucher.SaveUpdate(second, true);
                 TableVvoucher.SaveUpdate(typed, true);
                 Assert.Equal((code + "1", code + "2", "R77"), (first.Vchno, second.Vchno, typed.Vchno));
+                // A counter of four digits is read whole.
+                var thousandth = new VvoucherModel { Vchno = code + "1000", Vdate = DataAccess.Companydtfrom, Acno = "none", Mode = mode.Id, Iamt = 10 };
+                var next = new VvoucherModel { Vdate = DataAccess.Companydtfrom, Acno = "none", Mode = mode.Id, Iamt = 10 };
+                TableVvoucher.SaveUpdate(thousandth, true);
+                TableVvoucher.SaveUpdate(next, true);
+                Assert.Equal(code + "1001", next.Vchno);
             }
             finally
             {

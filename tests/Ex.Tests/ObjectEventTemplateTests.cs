@@ -43,5 +43,17 @@ namespace Ex.Tests
 				Assert.Equal("from source", button.Text);
 			}
 		}
+
+		[Fact]
+		public void Handle_block_binds_an_event_of_a_top_level_delegate_type()
+		{
+			using (NotifyingButton button = new NotifyingButton())
+			{
+				ObjectEventTemplate t = new ObjectEventTemplate();
+				t.AttachTemplate(button, "handle TextChanged(sender, e)\r\n{\r\nWidth = 77\r\n}");
+				button.Text = "changed";
+				Assert.Equal(77, button.Width);
+			}
+		}
 	}
 }
