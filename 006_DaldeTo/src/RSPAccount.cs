@@ -5,7 +5,7 @@ namespace DaldeTo
 {
     /// <summary>
     /// The RSP account screen: the controls its designer creates, the grids, the account's figures,
-    /// and the wiring of the handlers of RSPAccount.2.Designer.cs and RSPAccount.3.Designer.cs.
+    /// and the wiring of the handlers of RSPAccount.EmiSheet.cs and RSPAccount.Menus.cs.
     /// </summary>
     public partial class RSPAccount : Form
     {
