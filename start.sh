@@ -13,5 +13,5 @@ if ! (echo >/dev/tcp/127.0.0.1/$port) 2>/dev/null; then
   trap 'kill $server 2>/dev/null' EXIT
   for _ in $(seq 100); do (echo >/dev/tcp/127.0.0.1/$port) 2>/dev/null && break; sleep 0.2; done
 fi
-cd 006_DaldeTo/src/bin/Debug/net48
+cd DaldeTo/src/bin/Debug/net48
 MONO_IOMAP=all mono DaldeTo.exe
