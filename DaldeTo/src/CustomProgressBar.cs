@@ -41,10 +41,10 @@ public class CustomProgressBar : ProgressBar
             // Centres the text on the control, shifted 2 pixels down to line up with the inset
             // fill.
             var point = new System.Drawing.Point(
-                checked((int)(Math.Round((double)base.Width / 2.0 - (double)((float)size.Width / 2.0f))))
-              , checked((int)(Math.Round((double)base.Height / 2.0 - (double)((float)size.Height / 2.0f) + 2.0)))
+                checked((int)(Math.Round(base.Width / 2.0 - size.Width / 2.0)))
+              , checked((int)(Math.Round(base.Height / 2.0 - size.Height / 2.0 + 2.0)))
             );
-            e.Graphics.DrawString(label, font, (System.Drawing.Brush)System.Drawing.Brushes.Black, point);
+            e.Graphics.DrawString(label, font, System.Drawing.Brushes.Black, point);
         }
     }
 }

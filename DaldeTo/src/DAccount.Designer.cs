@@ -30,8 +30,7 @@ public partial class DAccount : Form
         if (Count > 0)
 
         {
-            var nameBox = TxtAname;
-            nameBox.Text = nameBox.Text + " DT(" + DtpAgDt.Text + ")";
+            TxtAname.Text = TxtAname.Text + " DT(" + DtpAgDt.Text + ")";
             Label58.Text = "* This Same Name Account Already Exist";
             TxtAname.Focus();
         }

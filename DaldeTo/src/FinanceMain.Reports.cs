@@ -17,7 +17,7 @@ public partial class FinanceMain : Form
 			TopLevel = true,
 			TopMost = false
 		};
-		((Form)report).ShowDialog();
+		report.ShowDialog();
 	}
 
 	private void PayInSlipToolStripMenuItem_Click(object sender, EventArgs e)
@@ -27,7 +27,7 @@ public partial class FinanceMain : Form
 			TopLevel = true,
 			TopMost = false
 		};
-		((Form)payInSlip).Show();
+		payInSlip.Show();
 	}
 
 	private void DepositedChequesToolStripMenuItem_Click(object sender, EventArgs e)
@@ -40,6 +40,6 @@ public partial class FinanceMain : Form
 			TopLevel = true,
 			TopMost = false
 		};
-		((Form)pos).ShowDialog();
+		pos.ShowDialog();
 	}
 }

@@ -107,10 +107,10 @@ public partial class FinanceMain : Form
 		graphics.FillRectangle(PBrush, 2, 2, rectangle.Width, rectangle.Height);
 		using (Font font = new Font(FontFamily.GenericSerif, 10f))
 		{
-			SizeF sizeF = graphics.MeasureString($"{RuntimeHelpers.GetObjectValue(Tag)}", font);
+			SizeF sizeF = graphics.MeasureString($"{Tag}", font);
 			// Centres the caption on the sender, with 2 pixels added to the vertical position.
 			Point point = new Point(Conversions.ToInteger(Operators.SubtractObject(Operators.DivideObject(NewLateBinding.LateGet(sender, null, "Width", new object[0], null, null, null), 2), sizeF.Width / 2f)), Conversions.ToInteger(Operators.AddObject(Operators.SubtractObject(Operators.DivideObject(NewLateBinding.LateGet(sender, null, "Height", new object[0], null, null, null), 2), sizeF.Height / 2f), 2)));
-			graphics.DrawString($"{RuntimeHelpers.GetObjectValue(Tag)}", font, Brushes.Black, point);
+			graphics.DrawString($"{Tag}", font, Brushes.Black, point);
 		}
 		NewLateBinding.LateCall(sender, null, "Refresh", new object[0], null, null, null, true);
 	}
@@ -251,7 +251,7 @@ public partial class FinanceMain : Form
 			TopMost = false
 		}.ShowDialog();
 		// Rebuilds the dashboard after the task dialog closes, so the tiles show task changes.
-		FinanceMain_Shown(RuntimeHelpers.GetObjectValue(sender), e);
+		FinanceMain_Shown(sender, e);
 	}
 
 	private void DisbursmentPendingToolStripMenuItem_Click(object sender, EventArgs e)

@@ -31,7 +31,7 @@ namespace DaldeTo
             }
             else
             {
-                TxtAname_Leave(RuntimeHelpers.GetObjectValue(sender), e);
+                TxtAname_Leave(sender, e);
                 if (Label58.Text.Length > 1)
                 {
                     return;
@@ -199,7 +199,7 @@ namespace DaldeTo
                             TxtAname.Text = "RSP " + TxtVehicle.Text;
                         else
                             TxtAname.Text = TxtVehicle.Text + " " + TxtOwner.Text;
-                        TxtAname_Leave(RuntimeHelpers.GetObjectValue(sender), e);
+                        TxtAname_Leave(sender, e);
                     }
                 }
                 else if (record.Rows.Count > 1)
@@ -286,7 +286,7 @@ namespace DaldeTo
 
                     query = query + "INSERT INTO vvoucher (id ,vchno,vdate ,acno ,mode ,iamt  ,damt ,hamt ,dueint ,ipaid ,bounce ,vchtype ,note ,chqno ,dlastdt,dlastamt ,hlastdt,hlastamt ,rhpa ,loss ,aclose ,aint ,discount ,piamt  ,pdamt ,phamt,seizing,doc,spayment ,edate ,userid) \r\n                            VALUES('@id' ,'','@vdate' ,'@acno' ,'@mode' ,@iamt ,@damt ,0 ,0 ,0 ,0 ,1 ,'@note' ,'' ,'',0 ,'',0 ,0 ,0 ,0 ,0 ,0 ,@piamt  ,@pdamt ,0 ,0,@doc,@spayment,'@edate' ,'@userid') ; ";
                     query = query.Replace("@id", id);
-                    query = query.Replace("@vdate", Convert.ToDateTime(RuntimeHelpers.GetObjectValue(items.get_CellValue(num2, 0))).ToString("yyyy/MM/dd"));
+                    query = query.Replace("@vdate", Convert.ToDateTime(items.get_CellValue(num2, 0)).ToString("yyyy/MM/dd"));
                     query = query.Replace("@acno", SqlQuoteEscape(TxtID.Text));
                     query = query.Replace("@mode", SqlQuoteEscape(items.get_CellData(num2, 1).ToString()));
                     if (items.get_CellValue(num2, 3).ToString().Length > 0)
@@ -347,7 +347,7 @@ namespace DaldeTo
 
                     query = query + "INSERT INTO vvoucher (id ,vchno,vdate ,acno ,mode ,iamt  ,damt ,hamt ,dueint ,ipaid ,bounce ,vchtype ,note ,chqno ,dlastdt,dlastamt ,hlastdt,hlastamt ,rhpa ,loss ,aclose ,aint ,discount ,piamt  ,pdamt ,phamt,seizing,doc,spayment ,edate ,userid) \r\n                            VALUES('@id' ,'','@vdate' ,'@acno' ,'@mode' ,@iamt ,@damt ,0 ,0 ,0 ,0 ,1 ,'@note' ,'' ,'',0 ,'',0 ,0 ,0 ,0 ,0 ,0 ,@piamt  ,@pdamt ,0 ,0,@doc,@spayment,'@edate' ,'@userid') ; ";
                     query = query.Replace("@id", id);
-                    query = query.Replace("@vdate", Convert.ToDateTime(RuntimeHelpers.GetObjectValue(items.get_CellValue(num2, 0))).ToString("yyyy/MM/dd"));
+                    query = query.Replace("@vdate", Convert.ToDateTime(items.get_CellValue(num2, 0)).ToString("yyyy/MM/dd"));
                     query = query.Replace("@acno", SqlQuoteEscape(TxtID.Text));
                     query = query.Replace("@mode", SqlQuoteEscape(items.get_CellData(num2, 1).ToString()));
                     if (items.get_CellValue(num2, 3).ToString().Length > 0)
@@ -392,7 +392,7 @@ namespace DaldeTo
 
                     query = query + "INSERT INTO wtask (id,pamount,Title,Vehicle,aname,tdate,wtask,ACType ,tnote ,fstatus,fclose,userid,sno) \r\n                    VALUES ('@id',0,'@note','@Vehicle','','@vdate','@note' , '@mode','@note' ,'None',@fclose,'@userid','@acno') ; \r\n                    INSERT INTO taskvch (vdate,mode,acname ,receive ,paid,vnote,wtask,userid,sno) \r\n                    VALUES ('@vdate','@Cmode','@mode' ,@doc ,0,'@note',@id,'@userid','@acno') ;";
                     query = query.Replace("@id", id);
-                    query = query.Replace("@vdate", Convert.ToDateTime(RuntimeHelpers.GetObjectValue(items.get_CellValue(num2, 0))).ToString("yyyy/MM/dd"));
+                    query = query.Replace("@vdate", Convert.ToDateTime(items.get_CellValue(num2, 0)).ToString("yyyy/MM/dd"));
                     query = query.Replace("@acno", SqlQuoteEscape(TxtID.Text));
                     query = query.Replace("@Cmode", SqlQuoteEscape(TxtID.Text));
                     query = query.Replace("@Vehicle", SqlQuoteEscape(Conversions.ToString(TxtVehicle.Tag)));

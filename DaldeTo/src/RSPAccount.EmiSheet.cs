@@ -10,8 +10,7 @@ namespace DaldeTo
 		public void LoadEmiSheet()
 		{
 			FinanceCal.GetDataSet.Tables.Clear();
-			global::System.Windows.Forms.Control lblVehicleno = LblVehicleno;
-			lblVehicleno.Tag = "";
+			LblVehicleno.Tag = "";
 			FinanceCal.Acno = LblAcno.Text;
 			checked
 			{
@@ -33,17 +32,15 @@ namespace DaldeTo
 							CmbSeized.SelectedIndex = (int)Math.Round(Conversion.Val(row["seized"].ToString()));
 							if (Conversions.ToBoolean(row["aclosed"]))
 							{
-								global::System.Windows.Forms.Label label = Label9;
-								label.BackColor = global::System.Drawing.Color.Red;
-								label.ForeColor = global::System.Drawing.Color.White;
-								label.Text = "A/c Closed";
+								Label9.BackColor = global::System.Drawing.Color.Red;
+								Label9.ForeColor = global::System.Drawing.Color.White;
+								Label9.Text = "A/c Closed";
 							}
 							else
 							{
-								global::System.Windows.Forms.Label label2 = Label9;
-								label2.BackColor = global::System.Drawing.Color.Transparent;
-								label2.ForeColor = global::System.Drawing.Color.DarkGray;
-								label2.Text = "Active";
+								Label9.BackColor = global::System.Drawing.Color.Transparent;
+								Label9.ForeColor = global::System.Drawing.Color.DarkGray;
+								Label9.Text = "Active";
 							}
 							if (string.IsNullOrEmpty(row["baddress"].ToString()))
 							{
@@ -150,13 +147,11 @@ namespace DaldeTo
 							LblHirerMobile.Text = row["mobile"].ToString();
 							if (!string.IsNullOrEmpty(row["ph1"].ToString()))
 							{
-								global::System.Windows.Forms.Label label = LblHirerMobile;
-								label.Text = label.Text + " , " + row["ph1"].ToString();
+								LblHirerMobile.Text = LblHirerMobile.Text + " , " + row["ph1"].ToString();
 							}
 							if (!string.IsNullOrEmpty(row["ph2"].ToString()))
 							{
-								global::System.Windows.Forms.Label label2 = LblHirerMobile;
-								label2.Text = label2.Text + " , " + row["ph2"].ToString();
+								LblHirerMobile.Text = LblHirerMobile.Text + " , " + row["ph2"].ToString();
 							}
 							if (Conversion.Val(row["blacklist"].ToString()) == 1.0)
 							{
@@ -311,7 +306,7 @@ namespace DaldeTo
 							totalDueInt = (int)Math.Round((double)totalDueInt + Conversion.Val(row["dueint"].ToString()));
 							totalReceivedInt = (int)Math.Round((double)totalReceivedInt + Conversion.Val(row["Receiveint"].ToString()));
 							int rowItem = items.InsertItem(parentItem, "", "");
-							if (Conversions.ToBoolean(Operators.AndObject(RuntimeHelpers.GetObjectValue(Operators.CompareObjectLessEqual(row["EMIDT"], DateTime.Now, false)), RuntimeHelpers.GetObjectValue(Operators.CompareObjectEqual(Conversion.Val(row["receiveemi"].ToString()), 0, false)))))
+							if (Conversions.ToBoolean(Operators.AndObject(Operators.CompareObjectLessEqual(row["EMIDT"], DateTime.Now, false), Operators.CompareObjectEqual(Conversion.Val(row["receiveemi"].ToString()), 0, false))))
 							{
 								items.set_ItemBackColor(rowItem, global::System.Drawing.Color.LemonChiffon);
 							}
@@ -352,9 +347,9 @@ namespace DaldeTo
 							items.set_CellHasCheckBox(rowItem, 5, true);
 							items.set_CellState(rowItem, 5, (int)Math.Round(Conversion.Val(row["ipaid"].ToString())));
 							items.set_CellEnabled(rowItem, 5, false);
-							items.set_CellValue(rowItem, 6, RuntimeHelpers.GetObjectValue(Interaction.IIf(Conversion.Val(row["days"].ToString()) == 0.0, "", Conversion.Val(row["days"].ToString()))));
-							items.set_CellValue(rowItem, 7, RuntimeHelpers.GetObjectValue(Interaction.IIf(Conversion.Val(row["dueint"].ToString()) == 0.0, "", Conversion.Val(row["dueint"].ToString()))));
-							items.set_CellValue(rowItem, 9, RuntimeHelpers.GetObjectValue(Interaction.IIf(Conversion.Val(row["Receiveint"].ToString()) == 0.0, "", Conversion.Val(row["Receiveint"].ToString()))));
+							items.set_CellValue(rowItem, 6, Interaction.IIf(Conversion.Val(row["days"].ToString()) == 0.0, "", Conversion.Val(row["days"].ToString())));
+							items.set_CellValue(rowItem, 7, Interaction.IIf(Conversion.Val(row["dueint"].ToString()) == 0.0, "", Conversion.Val(row["dueint"].ToString())));
+							items.set_CellValue(rowItem, 9, Interaction.IIf(Conversion.Val(row["Receiveint"].ToString()) == 0.0, "", Conversion.Val(row["Receiveint"].ToString())));
 							items.set_CellValue(rowItem, 10, row["Mode"].ToString());
 							items.set_CellValue(rowItem, 12, row["vchno"].ToString());
 							items.set_CellData(rowItem, 1, row["vchno"].ToString());
@@ -617,19 +612,17 @@ namespace DaldeTo
 		{
 			if (Label9.BackColor == global::System.Drawing.Color.Red)
 			{
-				global::System.Windows.Forms.Label label = Label9;
-				label.BackColor = global::System.Drawing.Color.Transparent;
-				label.ForeColor = global::System.Drawing.Color.DarkGray;
-				label.Text = "Active";
+				Label9.BackColor = global::System.Drawing.Color.Transparent;
+				Label9.ForeColor = global::System.Drawing.Color.DarkGray;
+				Label9.Text = "Active";
 				UpdateData("aclosed = 0");
 			}
 			else
 			{
-				global::System.Windows.Forms.Label label2 = Label9;
-				label2.BackColor = global::System.Drawing.Color.Red;
-				label2.ForeColor = global::System.Drawing.Color.AntiqueWhite;
+				Label9.BackColor = global::System.Drawing.Color.Red;
+				Label9.ForeColor = global::System.Drawing.Color.AntiqueWhite;
 				UpdateData("aclosed = 1");
-				label2.Text = "A/c Closed";
+				Label9.Text = "A/c Closed";
 			}
 		}
 	}

@@ -197,11 +197,10 @@ public partial class RSPAccount : global::System.Windows.Forms.Form
 		{
 			// make grid
 			{
-				var withBlock = ExgridIrr;
-				withBlock.BeginUpdate();
-				withBlock.ColumnAutoResize = false;
-				withBlock.SortOnClick = selrebex.EXGRIDLib.SortOnClickEnum.exNoSort;
-				var columns = withBlock.Columns;
+				ExgridIrr.BeginUpdate();
+				ExgridIrr.ColumnAutoResize = false;
+				ExgridIrr.SortOnClick = selrebex.EXGRIDLib.SortOnClickEnum.exNoSort;
+				var columns = ExgridIrr.Columns;
 				columns.Clear();
 				columns.Add("Opening Principal").Width = 80;
 				columns.Add("Receive Date").Width = 80;
