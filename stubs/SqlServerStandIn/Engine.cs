@@ -59,14 +59,14 @@ namespace SqlServerStandIn
             connection.CreateFunction("scope_identity", () => scopeIdentity, false);
             connection.CreateFunction("last_identity", () => lastIdentity, false);
             connection.CreateFunction<object, object, object, object>("datediff", (part, a, b) => DateDiff(Str(part), a, b), true);
-            connection.CreateFunction<object, object, object, object>("tcast", (v, type, tr) => Cast(N(v), Str(type), Convert.ToInt64(tr) != 0), true);
-            connection.CreateFunction<object>("tconvert", args => ConvertStyle(Str(args[0]), N(args[1]), args.Length > 2 ? N(args[2]) : null), true);
-            connection.CreateFunction<object, object>("tlen", v => N(v) == null ? null : (object)(long)Str(v).TrimEnd(' ').Length, true);
-            connection.CreateFunction<object>("tconcat", args => string.Concat(args.Select(a => N(a) == null ? "" : Str(a))), true);
-            connection.CreateFunction<object, object, object, object>("ttranslate", (s, from, to) => Translate(N(s), Str(from), Str(to)), true);
-            connection.CreateFunction<object, object, object>("treplicate", (s, n) => N(s) == null || N(n) == null ? null : string.Concat(Enumerable.Repeat(Str(s), (int)Math.Max(0, Convert.ToInt64(n)))), true);
-            connection.CreateFunction<object, object, object, object>("treplace", (s, f, r) => N(s) == null || N(f) == null || N(r) == null ? null : Str(f).Length == 0 ? Str(s) : Str(s).Replace(Str(f), Str(r), StringComparison.OrdinalIgnoreCase), true);
-            connection.CreateFunction<object, object, object>("tdate", (v, kind) => StoreDate(N(v), Convert.ToInt32(kind)), true);
+            connection.CreateFunction<object, object, object, object>("tcast", (v, type, tr) => Cast(NullIfDbNull(v), Str(type), Convert.ToInt64(tr) != 0), true);
+            connection.CreateFunction<object>("tconvert", args => ConvertStyle(Str(args[0]), NullIfDbNull(args[1]), args.Length > 2 ? NullIfDbNull(args[2]) : null), true);
+            connection.CreateFunction<object, object>("tlen", v => NullIfDbNull(v) == null ? null : (object)(long)Str(v).TrimEnd(' ').Length, true);
+            connection.CreateFunction<object>("tconcat", args => string.Concat(args.Select(a => NullIfDbNull(a) == null ? "" : Str(a))), true);
+            connection.CreateFunction<object, object, object, object>("ttranslate", (s, from, to) => Translate(NullIfDbNull(s), Str(from), Str(to)), true);
+            connection.CreateFunction<object, object, object>("treplicate", (s, n) => NullIfDbNull(s) == null || NullIfDbNull(n) == null ? null : string.Concat(Enumerable.Repeat(Str(s), (int)Math.Max(0, Convert.ToInt64(n)))), true);
+            connection.CreateFunction<object, object, object, object>("treplace", (s, f, r) => NullIfDbNull(s) == null || NullIfDbNull(f) == null || NullIfDbNull(r) == null ? null : Str(f).Length == 0 ? Str(s) : Str(s).Replace(Str(f), Str(r), StringComparison.OrdinalIgnoreCase), true);
+            connection.CreateFunction<object, object, object>("tdate", (v, kind) => StoreDate(NullIfDbNull(v), Convert.ToInt32(kind)), true);
             connection.CreateFunction<object, object>("sqltype", t =>
             {
                 string b = Str(t).Split('(')[0].Trim().ToLowerInvariant();
@@ -74,9 +74,9 @@ namespace SqlServerStandIn
             }, true);
         }
 
-        static object N(object v) => v is DBNull ? null : v;
+        static object NullIfDbNull(object v) => v is DBNull ? null : v;
 
-        static string Str(object v) => N(v) switch
+        static string Str(object v) => NullIfDbNull(v) switch
         {
             null => null,
             double d => d.ToString("G15", Inv),
@@ -87,7 +87,7 @@ namespace SqlServerStandIn
 
         public static DateTime? ParseDate(object v)
         {
-            if (N(v) is not string s) return null;
+            if (NullIfDbNull(v) is not string s) return null;
             s = s.Trim();
             if (DateTime.TryParseExact(s, DateFormats, Inv, DateTimeStyles.None, out var d)) return d;
             if (DateTime.TryParse(s, Inv, DateTimeStyles.None, out d)) return d;
@@ -358,26 +358,26 @@ namespace SqlServerStandIn
         static bool IsStar(List<Tok> t, (int a, int b) it)
         {
             int i = it.b - 1;
-            while (i >= it.a && t[i].Kind == K.Ws) i--;
+            while (i >= it.a && t[i].Kind == TokenKind.Ws) i--;
             return i >= it.a && t[i].Text == "*" && (i == Translator.NextSig(t, it.a, it.b) || t[i - 1].Text == ".");
         }
 
-        static List<Tok> Sig(List<Tok> t, int a, int b) => t.GetRange(a, b - a).Where(x => x.Kind != K.Ws).ToList();
+        static List<Tok> Significant(List<Tok> t, int a, int b) => t.GetRange(a, b - a).Where(x => x.Kind != TokenKind.Ws).ToList();
 
         static bool HasAlias(List<Tok> t, int a, int b)
         {
-            var s = Sig(t, a, b);
+            var s = Significant(t, a, b);
             if (s.Count < 2) return false;
             var last = s[^1];
             var prev = s[^2];
-            return prev.Is("AS") || ((last.Kind == K.Word || last.Kind == K.Ident) && !Keywords.Contains(last.Text)
-                && (prev.Text == ")" || prev.Kind == K.Word || prev.Kind == K.Ident || prev.Kind == K.Num || prev.Kind == K.Str));
+            return prev.Is("AS") || ((last.Kind == TokenKind.Word || last.Kind == TokenKind.Ident) && !Keywords.Contains(last.Text)
+                && (prev.Text == ")" || prev.Kind == TokenKind.Word || prev.Kind == TokenKind.Ident || prev.Kind == TokenKind.Num || prev.Kind == TokenKind.Str));
         }
 
         static bool IsPlainColumn(List<Tok> t, int a, int b)
         {
-            var s = Sig(t, a, b);
-            return (s.Count == 1 && s[0].Kind != K.Num && s[0].Kind != K.Str) || (s.Count == 3 && s[1].Text == ".");
+            var s = Significant(t, a, b);
+            return (s.Count == 1 && s[0].Kind != TokenKind.Num && s[0].Kind != TokenKind.Str) || (s.Count == 3 && s[1].Text == ".");
         }
 
         Dictionary<string, List<string>> ColumnTypes(List<string> tables)
@@ -430,7 +430,7 @@ namespace SqlServerStandIn
             for (int i = a; i < b; i++)
             {
                 var k = t[i];
-                if ((k.Kind != K.Word && k.Kind != K.Ident) || Keywords.Contains(k.Text) || k.Text.StartsWith('@')) continue;
+                if ((k.Kind != TokenKind.Word && k.Kind != TokenKind.Ident) || Keywords.Contains(k.Text) || k.Text.StartsWith('@')) continue;
                 int n = Translator.NextSig(t, i + 1, b);
                 if (n < b && (t[n].Text == "(" || t[n].Text == ".")) continue;
                 if (colTypes.TryGetValue(k.Name, out var decls)) refs.AddRange(decls.Select(FromDecl).Where(x => x != null));

@@ -4,12 +4,12 @@ using System.Text.RegularExpressions;
 
 namespace SqlServerStandIn
 {
-    internal enum K { Ws, Word, Str, Num, Ident, Op }
+    internal enum TokenKind { Ws, Word, Str, Num, Ident, Op }
 
-    internal readonly record struct Tok(K Kind, string Text)
+    internal readonly record struct Tok(TokenKind Kind, string Text)
     {
-        public bool Is(string word) => (Kind == K.Word || Kind == K.Op) && Text.Equals(word, StringComparison.OrdinalIgnoreCase);
-        public string Name => Kind == K.Ident ? Text.Substring(1, Text.Length - 2) : Text;
+        public bool Is(string word) => (Kind == TokenKind.Word || Kind == TokenKind.Op) && Text.Equals(word, StringComparison.OrdinalIgnoreCase);
+        public string Name => Kind == TokenKind.Ident ? Text.Substring(1, Text.Length - 2) : Text;
     }
 
     /// <summary>Tokenizes T-SQL, splits batches into statements and rewrites them for SQLite.</summary>
@@ -32,38 +32,38 @@ namespace SqlServerStandIn
             {
                 char c = s[i];
                 int start = i;
-                if (char.IsWhiteSpace(c)) { while (i < s.Length && char.IsWhiteSpace(s[i])) i++; list.Add(new Tok(K.Ws, s[start..i])); }
-                else if (c == '-' && i + 1 < s.Length && s[i + 1] == '-') { while (i < s.Length && s[i] != '\n') i++; list.Add(new Tok(K.Ws, " ")); }
-                else if (c == '/' && i + 1 < s.Length && s[i + 1] == '*') { int e = s.IndexOf("*/", i + 2); i = e < 0 ? s.Length : e + 2; list.Add(new Tok(K.Ws, " ")); }
+                if (char.IsWhiteSpace(c)) { while (i < s.Length && char.IsWhiteSpace(s[i])) i++; list.Add(new Tok(TokenKind.Ws, s[start..i])); }
+                else if (c == '-' && i + 1 < s.Length && s[i + 1] == '-') { while (i < s.Length && s[i] != '\n') i++; list.Add(new Tok(TokenKind.Ws, " ")); }
+                else if (c == '/' && i + 1 < s.Length && s[i + 1] == '*') { int e = s.IndexOf("*/", i + 2); i = e < 0 ? s.Length : e + 2; list.Add(new Tok(TokenKind.Ws, " ")); }
                 else if (c == '\'' || ((c == 'N' || c == 'n') && i + 1 < s.Length && s[i + 1] == '\''))
                 {
                     if (c != '\'') i++;
                     int b = ++i;
                     while (i < s.Length && !(s[i] == '\'' && (i + 1 >= s.Length || s[i + 1] != '\''))) i += s[i] == '\'' ? 2 : 1;
-                    list.Add(new Tok(K.Str, s[b..Math.Min(i, s.Length)].Replace("''", "'")));
+                    list.Add(new Tok(TokenKind.Str, s[b..Math.Min(i, s.Length)].Replace("''", "'")));
                     i++;
                 }
                 else if (c == '[' || c == '"')
                 {
                     int e = s.IndexOf(c == '[' ? ']' : '"', i + 1);
                     i = e < 0 ? s.Length : e + 1;
-                    list.Add(new Tok(K.Ident, s[start..i]));
+                    list.Add(new Tok(TokenKind.Ident, s[start..i]));
                 }
                 else if (char.IsDigit(c) || (c == '.' && i + 1 < s.Length && char.IsDigit(s[i + 1])))
                 {
                     while (i < s.Length && (char.IsLetterOrDigit(s[i]) || s[i] == '.')) i++;
-                    list.Add(new Tok(K.Num, s[start..i]));
+                    list.Add(new Tok(TokenKind.Num, s[start..i]));
                 }
                 else if (char.IsLetter(c) || c == '_' || c == '@' || c == '#')
                 {
                     while (i < s.Length && (char.IsLetterOrDigit(s[i]) || s[i] == '_' || s[i] == '@' || s[i] == '#' || s[i] == '$')) i++;
-                    list.Add(new Tok(K.Word, s[start..i]));
+                    list.Add(new Tok(TokenKind.Word, s[start..i]));
                 }
                 else
                 {
                     i++;
                     if (i < s.Length && (s[start..(i + 1)] is "<>" or "<=" or ">=" or "!=" or "||")) i++;
-                    list.Add(new Tok(K.Op, s[start..i]));
+                    list.Add(new Tok(TokenKind.Op, s[start..i]));
                 }
             }
             return list;
@@ -79,23 +79,23 @@ namespace SqlServerStandIn
             {
                 if (t.Text == "(") depth++;
                 else if (t.Text == ")") depth--;
-                bool boundary = depth == 0 && (t.Text == ";" || (t.Kind == K.Word && StatementStarts.Contains(t.Text)
-                    && cur.Any(x => x.Kind != K.Ws) && !cur.First(x => x.Kind != K.Ws).Is("ALTER")));
+                bool boundary = depth == 0 && (t.Text == ";" || (t.Kind == TokenKind.Word && StatementStarts.Contains(t.Text)
+                    && cur.Any(x => x.Kind != TokenKind.Ws) && !cur.First(x => x.Kind != TokenKind.Ws).Is("ALTER")));
                 if (boundary)
                 {
-                    if (cur.Any(x => x.Kind != K.Ws)) result.Add(cur);
+                    if (cur.Any(x => x.Kind != TokenKind.Ws)) result.Add(cur);
                     cur = new List<Tok>();
                     if (t.Text == ";") continue;
                 }
                 cur.Add(t);
             }
-            if (cur.Any(x => x.Kind != K.Ws)) result.Add(cur);
+            if (cur.Any(x => x.Kind != TokenKind.Ws)) result.Add(cur);
             return result;
         }
 
         public static int NextSig(List<Tok> t, int i, int end)
         {
-            while (i < end && t[i].Kind == K.Ws) i++;
+            while (i < end && t[i].Kind == TokenKind.Ws) i++;
             return i;
         }
 
@@ -127,7 +127,7 @@ namespace SqlServerStandIn
         public static string Join(List<Tok> t, int a, int b)
         {
             var sb = new StringBuilder();
-            for (int i = a; i < b; i++) sb.Append(t[i].Kind == K.Str ? Quote(t[i].Text) : t[i].Text);
+            for (int i = a; i < b; i++) sb.Append(t[i].Kind == TokenKind.Str ? Quote(t[i].Text) : t[i].Text);
             return sb.ToString().Trim();
         }
 
@@ -150,8 +150,8 @@ namespace SqlServerStandIn
             for (int i = a; i < b; i++)
             {
                 var k = t[i];
-                if (k.Kind == K.Str) { sb.Append(Quote(NormalizeDateLiteral(k.Text))); continue; }
-                if (k.Kind != K.Word) { sb.Append(k.Text); continue; }
+                if (k.Kind == TokenKind.Str) { sb.Append(Quote(NormalizeDateLiteral(k.Text))); continue; }
+                if (k.Kind != TokenKind.Word) { sb.Append(k.Text); continue; }
                 int nx = NextSig(t, i + 1, b);
                 if (nx + 1 < b && t[nx].Text == "." && (k.Is("sys") || k.Is("INFORMATION_SCHEMA")))
                 {
@@ -262,7 +262,7 @@ namespace SqlServerStandIn
             {
                 if (!(t[i].Is("FROM") || t[i].Is("JOIN") || t[i].Is("INTO") || t[i].Is("UPDATE") || t[i].Is("TABLE"))) continue;
                 int n = NextSig(t, i + 1, t.Count);
-                if (n < t.Count && (t[n].Kind == K.Word || t[n].Kind == K.Ident)) r.Add(t[n].Name);
+                if (n < t.Count && (t[n].Kind == TokenKind.Word || t[n].Kind == TokenKind.Ident)) r.Add(t[n].Name);
             }
             return r;
         }
