@@ -509,25 +509,25 @@ namespace selrebex.DataSetProvider
 																		object v2 = editor.GetValue(col, null);
 																		if (v2 != null)
 																		{
-																			int n = 1;
+																			int n = (int)EXGRIDLib.EditTypeEnum.EditType;
 																			PropertyInfo editType = v2.GetType().GetProperty("EditType");
 																			if (editType != null)
 																			{
 																				if (pdBound.PropertyType == typeof(int))
 																				{
-																					n = 4;
+																					n = (int)EXGRIDLib.EditTypeEnum.SpinType;
 																				}
 																				else if (pdBound.PropertyType == typeof(bool))
 																				{
-																					n = 19;
+																					n = (int)EXGRIDLib.EditTypeEnum.CheckValueType;
 																				}
 																				else if (pdBound.PropertyType == typeof(DateTime))
 																				{
-																					n = 7;
+																					n = (int)EXGRIDLib.EditTypeEnum.DateType;
 																				}
 																				else if (pdBound.PropertyType == typeof(byte[]))
 																				{
-																					n = 11;
+																					n = (int)EXGRIDLib.EditTypeEnum.PictureType;
 																				}
 																				editType.SetValue(v2, n, null);
 																			}
