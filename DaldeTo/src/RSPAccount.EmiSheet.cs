@@ -122,10 +122,7 @@ namespace DaldeTo
 					}
 				}
 				Vehicleinfo();
-				global::System.Threading.Tasks.Task.Run(delegate
-				{
-					Invoke(new global::System.Action(Borrower));
-				});
+				BeginInvoke(new global::System.Action(Borrower));
 			}
 		}
 
