@@ -150,10 +150,9 @@ namespace DaldeTo.Tests
         {
             var account = NewAccount(Database.NewId());
             var entry = new ContinueModel { Cdate = DataAccess.Companydtfrom, Acno = account.Id, Cmonth = 2, Emidt = new DateTime(2024, 3, 15), Cnote = "two months", Mode = "CASH1", Amount = 500, Userid = "admin" };
-            Assert.Equal(1, TableContinue.SaveUpdate(entry, true));
-            Assert.Equal(0, Count($"SELECT COUNT(*) FROM voucher WHERE sno = '{entry.Id}'"));
-            // The update rewrites the entry and adds its receipt voucher; saving again replaces it.
-            Assert.Equal(2, TableContinue.SaveUpdate(entry, false));
+            // A new entry is stored with its receipt voucher; saving it again replaces the voucher.
+            Assert.Equal(2, TableContinue.SaveUpdate(entry, true));
+            Assert.Equal(1, Count($"SELECT COUNT(*) FROM voucher WHERE sno = '{entry.Id}'"));
             Assert.Equal(3, TableContinue.SaveUpdate(entry, false));
             Assert.Equal((2, "two months"), (TableContinue.GetById(entry.Id).Cmonth, TableContinue.GetById(entry.Id).Cnote));
             var v = Row($"SELECT d_name, c_name, amount, narration, vchtype, vchid FROM voucher WHERE sno = '{entry.Id}'");

@@ -14,8 +14,8 @@ namespace LorveVio.DatabaseHelper
     {
 
         /// <summary>
-        /// Inserts only add the FCONTINUE row; only the update path rewrites the voucher, so a new
-        /// entry has no voucher until it is saved again as an update.
+        /// Inserts add the FCONTINUE row and updates rewrite it; both write the entry's receipt
+        /// voucher.
         /// </summary>
         public static int SaveUpdate(ContinueModel Group, bool IsInsert)
         {
@@ -33,14 +33,16 @@ namespace LorveVio.DatabaseHelper
             string UpdtQury = @"Delete from voucher where sno = @id AND vchid = 15 ;
                                    UPDATE FCONTINUE SET cdate=@cdate,acno=@acno,cmonth=@cmonth,emidt=@emidt,cnote=@cnote,mode=@mode,Amount=@Amount,edate=@edate,USERID=@userid WHERE Id=@id ; ";
             // A new voucher is only written when the entry date is on or after the company's start
-            // date and an account number is set; otherwise an update leaves the entry with no
-            // voucher at all.
+            // date and an account number is set; otherwise the entry is saved with no voucher at
+            // all.
             if (DataAccess.Companydtfrom <= Group.Cdate && !string.IsNullOrEmpty(Group.Acno))
             {
                 // The debit side is the payment mode, and the blank columns are literal empty
                 // strings, not parameters.
-                UpdtQury += @"INSERT INTO voucher (sno,vchno,v_date,d_name ,c_name ,amount ,narration ,what ,chqno ,bank ,vchtype, vchid ,edate , userid) 
+                string VchQury = @"INSERT INTO voucher (sno,vchno,v_date,d_name ,c_name ,amount ,narration ,what ,chqno ,bank ,vchtype, vchid ,edate , userid) 
                             VALUES(@id, '', @cdate, @mode, @FrmVch, @Amount, @narration, '', '', '', 'Receipt', 15, @edate, @userid); ";
+                InsrtQury += VchQury;
+                UpdtQury += VchQury;
             }
             string query;
             if (IsInsert)
@@ -58,8 +60,8 @@ namespace LorveVio.DatabaseHelper
                 // count returned is the sum of rows affected by every statement.
                 using (SqlCommand command = new SqlCommand(query, connection))
                 {
-                    // @FrmVch and @narration are bound even on insert, where the SQL does not use
-                    // them.
+                    // @FrmVch and @narration are bound even when no voucher is written, where the
+                    // SQL does not use them.
                     command.Parameters.AddWithValue("@FrmVch", Cashid);
                     command.Parameters.AddWithValue("@narration", $"Being Continue Interest of {Acname}");
                     command.Parameters.AddWithValue("@id", Group.Id);
