@@ -119,14 +119,17 @@ public sealed class FinanceCalculation
                 // Months is the sum of the three tier counts; an empty or non-numeric value counts
                 // as 0 through Val.
                 RTFReplaceText(ref RTFText, "<<Months>>", Conversions.ToString(Conversion.Val(acrow["month1"].ToString()) + Conversion.Val(acrow["month2"].ToString()) + Conversions.ToDouble(Conversion.Val(acrow["month3"].ToString()).ToString())));
-                RTFReplaceText(ref RTFText, "<<O/S Principle>>", acrow["lastreceived"].ToString());
+                // The outstanding principal is the finance less its share of the instalments
+                // received, in proportion to the agreement value, as in the POS report.
+                double agreement = Conversion.Val(acrow["ins1"].ToString()) * Conversion.Val(acrow["month1"].ToString()) + Conversion.Val(acrow["ins2"].ToString()) * Conversion.Val(acrow["month2"].ToString()) + Conversion.Val(acrow["ins3"].ToString()) * Conversion.Val(acrow["month3"].ToString());
+                RTFReplaceText(ref RTFText, "<<O/S Principle>>", Conversions.ToString(Conversion.Val(acrow["finance"].ToString()) - (agreement == 0 ? 0 : Math.Truncate(Conversion.Val(acrow["finance"].ToString()) * Conversion.Val(acrow["receivedamt"].ToString()) / agreement))));
                 RTFReplaceText(ref RTFText, "<<Over Due>>", acrow["totaldue"].ToString());
 
             }
         }
 
         // ' Vehicle Details
-        if (DSAc.Tables["Vehicle"].Rows.Count > 0)
+        if (DSAc.Tables["Vehicle"]?.Rows.Count > 0)
         {
             foreach (DataRow vrow in DSAc.Tables["Vehicle"].Rows)
             {
@@ -150,7 +153,7 @@ public sealed class FinanceCalculation
         }
 
         // 'hirer Details
-        if (DSAc.Tables["hirer"].Rows.Count > 0)
+        if (DSAc.Tables["hirer"]?.Rows.Count > 0)
         {
             foreach (DataRow hrow in DSAc.Tables["hirer"].Rows)
             {
@@ -174,7 +177,7 @@ public sealed class FinanceCalculation
         }
 
         // ' G1 Details
-        if (DSAc.Tables["G1"].Rows.Count > 0)
+        if (DSAc.Tables["G1"]?.Rows.Count > 0)
         {
             foreach (DataRow grw in DSAc.Tables["G1"].Rows)
             {
@@ -211,13 +214,12 @@ public sealed class FinanceCalculation
     public static object EmiCalculator(decimal Loan, decimal AnnualRate, int Months)
     {
         decimal Amount = Loan;
-        // With a rate of 0 the formula divides 0 by 0 and gives NaN, which Convert.ToDecimal does
-        // not accept.
+        // With a rate of 0 the formula would divide 0 by 0, so the loan is split evenly instead.
         decimal IntRate = AnnualRate / 12M / 100M;
         decimal NoofMonths = Months;
         decimal moon = default;
         if (decimal.Compare(Amount, decimal.Zero) > 0)
-            moon = Convert.ToDecimal(Math.Abs(Convert.ToDouble(Amount) * Math.Pow(Convert.ToDouble(1M + IntRate), (double)NoofMonths) * Convert.ToDouble(IntRate) / (Math.Pow(Convert.ToDouble(1M + IntRate), (double)NoofMonths) - 1d)));
+            moon = IntRate == 0M ? Amount / NoofMonths : Convert.ToDecimal(Math.Abs(Convert.ToDouble(Amount) * Math.Pow(Convert.ToDouble(1M + IntRate), (double)NoofMonths) * Convert.ToDouble(IntRate) / (Math.Pow(Convert.ToDouble(1M + IntRate), (double)NoofMonths) - 1d)));
         return Math.Round(moon, 2);
     }
 
@@ -292,9 +294,8 @@ public sealed class FinanceCalculation
             NPV = checked((int)Math.Round(Conversion.Val(TestRow["month1"].ToString()) + Conversion.Val(TestRow["month2"].ToString()) + Conversion.Val(TestRow["month3"].ToString())));
             PV = Conversions.ToDecimal(Conversion.Val(TestRow["finance"].ToString()));
             NNETS = NPV;
-            // With no tier months NPV is 0 and this division gives infinity, which ToDecimal
-            // cannot convert.
-            DUE = Conversions.ToDecimal((Conversion.Val(TestRow["finance"].ToString()) + Conversion.Val(TestRow["hpc"].ToString()) + Conversion.Val(TestRow["insurance"].ToString())) / NPV);
+            // With no tier months NPV is 0 and there is no instalment to divide into.
+            DUE = NPV == 0 ? 0M : Conversions.ToDecimal((Conversion.Val(TestRow["finance"].ToString()) + Conversion.Val(TestRow["hpc"].ToString()) + Conversion.Val(TestRow["insurance"].ToString())) / NPV);
             DAT = Conversions.ToDate(TestRow["Agdate"]);
             var FMethod = Conversions.ToDecimal(Conversion.Val(TestRow["method"].ToString()).ToString());
             if (decimal.Compare(IRRRATE, decimal.Zero) == 0)
@@ -327,13 +328,15 @@ public sealed class FinanceCalculation
                 TII = Convert.ToInt32(decimal.Add(TII, NNINTEREST));
                 DUE = default;
 
-                // After each receipt, interest runs on to UPTODATE, and DAT is set to UPTODATE, so
-                // the next receipt counts its days from UPTODATE.
-                NNDAYS = checked((int)unchecked(Microsoft.VisualBasic.DateAndTime.DateDiff(DateInterval.Day, DAT, UPTODATE, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)));
-                DAT = UPTODATE;
-                var NNINTEREST1 = Math.Round(decimal.Multiply(decimal.Divide(decimal.Divide(decimal.Multiply(DBALANCE, DRATE), 100M), 30M), NNDAYS), 0);
-                DBALANCE = Math.Round(decimal.Subtract(decimal.Add(DBALANCE, NNINTEREST1), DUE), 0);
-                TII = Convert.ToInt32(decimal.Add(TII, NNINTEREST1));
+                // After the last receipt, interest runs on to UPTODATE.
+                if (vchRow == VchDt.Rows[VchDt.Rows.Count - 1])
+                {
+                    NNDAYS = checked((int)unchecked(Microsoft.VisualBasic.DateAndTime.DateDiff(DateInterval.Day, DAT, UPTODATE, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)));
+                    DAT = UPTODATE;
+                    var NNINTEREST1 = Math.Round(decimal.Multiply(decimal.Divide(decimal.Divide(decimal.Multiply(DBALANCE, DRATE), 100M), 30M), NNDAYS), 0);
+                    DBALANCE = Math.Round(decimal.Subtract(decimal.Add(DBALANCE, NNINTEREST1), DUE), 0);
+                    TII = Convert.ToInt32(decimal.Add(TII, NNINTEREST1));
+                }
             }
         }
 
@@ -440,14 +443,15 @@ public sealed class FinanceCalculation
         /// <summary>
         /// Builds the full instalment schedule for Acno, lays receipts across the instalments in
         /// date order, adds overdue interest per row, then writes the totals back to vaccount. The
-        /// Dues, MonthPassed and ReceiveEMi fields are reset here; TotalDue is reset before the due
-        /// pass.
+        /// Dues, MonthPassed, ReceiveEMi and DueUPto fields are reset here; TotalDue is reset before
+        /// the due pass. With nothing due, no due-upto date is stored.
         /// </summary>
         public DataTable EmiSheet()
         {
             Dues = 0;
             MonthPassed = 0;
             ReceiveEMi = 0; // Due
+            DueUPto = default;
             int L;
             // Get Data from Database
             AppDefaultSetting CDefault = new AppDefaultSetting();
@@ -933,7 +937,7 @@ public sealed class FinanceCalculation
             UpStr = UpStr.Replace("@dues", Dues.ToString());
             UpStr = UpStr.Replace("@totaldue", TotalDue.ToString());
             UpStr = UpStr.Replace("@receivedamt", ReceiveEMi.ToString());
-            UpStr = UpStr.Replace("@dueupto", DueUPto.ToString("yyyy-MM-dd"));
+            UpStr = UpStr.Replace("'@dueupto'", DueUPto == default ? "NULL" : "'" + DueUPto.ToString("yyyy-MM-dd") + "'");
             UpStr = UpStr.Replace("@agexpiry", AgExpiry.ToString("yyyy-MM-dd"));
             UpStr = UpStr.Replace("@lastreceived", LastReceived.ToString("yyyy-MM-dd"));
             DbConnectSqlClient.ExecuteQuery(UpStr, "");
@@ -1541,9 +1545,6 @@ public sealed class FinanceCalculation
                                     TNamt = decimal.Multiply(decimal.Divide(decimal.Divide(decimal.Multiply(new decimal(Amount), Rate), 100M), 30M), DefInt.MDays);
                                 }
                             }
-
-                            if (Mint == 0L & Dint > DefInt.Relief & DefInt.MDays > 0)
-                                TNamt = decimal.Multiply(decimal.Divide(decimal.Divide(decimal.Multiply(new decimal(Amount), Rate), 100M), 30M), DefInt.MDays);
                         }
 
                         Fdt = Tdt;

@@ -1,6 +1,7 @@
 using System.Data;
 using System.Drawing;
 using System.Linq;
+using System.Windows.Forms;
 using LorveVio;
 using LorveVio.CustomFunction;
 
@@ -45,6 +46,8 @@ namespace DaldeTo.Tests
         {
             Assert.Equal(8884.88m, FinanceCalculation.EmiCalculator(100000m, 12m, 12));
             Assert.Equal(0m, FinanceCalculation.EmiCalculator(0m, 12m, 12));
+            // At no interest the loan is split evenly.
+            Assert.Equal(1000m, FinanceCalculation.EmiCalculator(12000m, 0m, 12));
         }
 
         [Fact]
@@ -64,6 +67,15 @@ namespace DaldeTo.Tests
             Voucher(acno, "2024-01-31", "iamt, damt", "1000, 400");
             // 30 days at 1 a month on 10000 add 100, the receipt takes 1000: 9100; 30 more days add 91.
             Assert.Equal(9191, FinanceCalculation.IrrAccount(acno, 12m, new DateTime(2024, 3, 1)));
+            // An account with no instalment months is run the same way.
+            Database.Run($"UPDATE vaccount SET month1 = 0 WHERE id = '{acno}'");
+            Assert.Equal(9191, FinanceCalculation.IrrAccount(acno, 12m, new DateTime(2024, 3, 1)));
+            // Two receipts: 15 days on 9100 add 46, the receipt takes 1000: 8146; interest runs on
+            // to the end only after the last receipt: 15 days add 41.
+            string twice = Loan();
+            Voucher(twice, "2024-01-31", "iamt, damt", "1000, 400");
+            Voucher(twice, "2024-02-15", "iamt, damt", "1000, 400");
+            Assert.Equal(8187, FinanceCalculation.IrrAccount(twice, 12m, new DateTime(2024, 3, 1)));
         }
 
         [Fact]
@@ -82,6 +94,8 @@ namespace DaldeTo.Tests
         [InlineData(0, 5, 10, 0, "2024-01-10", "2024-01-16", 67, "2024-01-16")]
         // Mode 1: whole months only, plus PlusInt.
         [InlineData(1, 5, 10, 7, "2024-01-10", "2024-04-25", 607, "2024-04-25")]
+        // Mode 1 inside one month: days past the minimum days are charged by the day.
+        [InlineData(1, 5, 10, 7, "2024-01-10", "2024-01-25", 107, "2024-01-25")]
         // Mode 2: a part month past the relief counts whole and moves the date by the months charged.
         [InlineData(2, 5, 0, 0, "2024-01-10", "2024-04-25", 800, "2024-05-10")]
         [InlineData(2, 5, 0, 0, "2024-01-10", "2024-04-13", 600, "2024-04-10")]
@@ -113,6 +127,20 @@ namespace DaldeTo.Tests
             DataRow stored = Account(acno);
             Assert.Equal((2, 2000, 1000m, 3, new DateTime(2024, 3, 15), new DateTime(2024, 3, 15)),
                 (Convert.ToInt32(stored["dues"]), Convert.ToInt32(stored["totaldue"]), Convert.ToDecimal(stored["receivedamt"]), Convert.ToInt32(stored["monthpassed"]), (DateTime)stored["dueupto"], (DateTime)stored["agexpiry"]));
+            // Used again for an account with nothing due yet, no due-upto date is kept or stored.
+            finance.Acno = Loan();
+            Database.Run($"UPDATE vaccount SET commance = '{DateTime.Today.AddMonths(1):yyyy-MM-dd}' WHERE id = '{finance.Acno}'");
+            finance.EmiSheet();
+            Assert.Equal((0, default(DateTime), (object)DBNull.Value), (finance.Dues, finance.DueUPto, Account(finance.Acno)["dueupto"]));
+        }
+
+        [Fact]
+        public void LetterOfAnAccountNumberWithNoAccountRowIsFilledWithoutFailing()
+        {
+            // Mono's RichTextBox finds a tag without selecting it, so this letter holds none.
+            var letter = new RichTextBox { Text = "Dear Sir" };
+            FinanceCalculation.ReplaceLetter(ref letter, FinanceCalculation.FillCustomerDataset(Database.NewId()));
+            Assert.Equal("Dear Sir", letter.Text);
         }
 
         [Fact]
