@@ -80,7 +80,7 @@ public partial class FinanceMain : Form
 
 	/// <summary>
 	/// Paints a bar as a filled strip scaled to Value/Maximum with a centred caption. It reads the
-	/// sender late-bound, so any control exposing Tag, Value, Maximum, Width, Height,
+	/// sender late-bound, so any control exposing PBrush, Tag, Value, Maximum, Width, Height,
 	/// ClientRectangle, CreateGraphics and Refresh can use it. Maximum must be nonzero for the
 	/// ratio to convert to an integer.
 	/// </summary>
@@ -99,18 +99,15 @@ public partial class FinanceMain : Form
 		// on each side. For example, width 200 with Value 50 of 100 gives 96.
 		rectangle.Width = checked(Conversions.ToInteger(Operators.MultiplyObject(rectangle.Width, Operators.DivideObject(Conversions.ToDouble(NewLateBinding.LateGet(sender, null, "Value", new object[0], null, null, null)), NewLateBinding.LateGet(sender, null, "Maximum", new object[0], null, null, null)))) - 4);
 		rectangle.Height = checked(rectangle.Height - 4);
-		// A bar with no brush set falls back to light blue.
-		if (PBrush == null)
-		{
-			PBrush = Brushes.LightBlue;
-		}
+		// Each bar paints with its own brush; a bar with no brush set falls back to light blue.
+		PBrush = (Brush)NewLateBinding.LateGet(sender, null, "PBrush", new object[0], null, null, null) ?? Brushes.LightBlue;
 		graphics.FillRectangle(PBrush, 2, 2, rectangle.Width, rectangle.Height);
 		using (Font font = new Font(FontFamily.GenericSerif, 10f))
 		{
-			SizeF sizeF = graphics.MeasureString($"{Tag}", font);
+			SizeF sizeF = graphics.MeasureString($"{NewLateBinding.LateGet(sender, null, "Tag", new object[0], null, null, null)}", font);
 			// Centres the caption on the sender, with 2 pixels added to the vertical position.
 			Point point = new Point(Conversions.ToInteger(Operators.SubtractObject(Operators.DivideObject(NewLateBinding.LateGet(sender, null, "Width", new object[0], null, null, null), 2), sizeF.Width / 2f)), Conversions.ToInteger(Operators.AddObject(Operators.SubtractObject(Operators.DivideObject(NewLateBinding.LateGet(sender, null, "Height", new object[0], null, null, null), 2), sizeF.Height / 2f), 2)));
-			graphics.DrawString($"{Tag}", font, Brushes.Black, point);
+			graphics.DrawString($"{NewLateBinding.LateGet(sender, null, "Tag", new object[0], null, null, null)}", font, Brushes.Black, point);
 		}
 		NewLateBinding.LateCall(sender, null, "Refresh", new object[0], null, null, null, true);
 	}
