@@ -122,7 +122,8 @@ public sealed class FinanceCalculation
                 // The outstanding principal is the finance less its share of the instalments
                 // received, in proportion to the agreement value, as in the POS report.
                 double agreement = Conversion.Val(acrow["ins1"].ToString()) * Conversion.Val(acrow["month1"].ToString()) + Conversion.Val(acrow["ins2"].ToString()) * Conversion.Val(acrow["month2"].ToString()) + Conversion.Val(acrow["ins3"].ToString()) * Conversion.Val(acrow["month3"].ToString());
-                RTFReplaceText(ref RTFText, "<<O/S Principle>>", Conversions.ToString(Conversion.Val(acrow["finance"].ToString()) - (agreement == 0 ? 0 : Math.Truncate(Conversion.Val(acrow["finance"].ToString()) * Conversion.Val(acrow["receivedamt"].ToString()) / agreement))));
+                double finance = Conversion.Val(acrow["finance"].ToString());
+                RTFReplaceText(ref RTFText, "<<O/S Principle>>", Conversions.ToString(finance - (agreement == 0 ? 0 : Math.Truncate(finance * Conversion.Val(acrow["receivedamt"].ToString()) / agreement))));
                 RTFReplaceText(ref RTFText, "<<Over Due>>", acrow["totaldue"].ToString());
 
             }

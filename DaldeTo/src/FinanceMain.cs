@@ -102,12 +102,13 @@ public partial class FinanceMain : Form
 		// Each bar paints with its own brush; a bar with no brush set falls back to light blue.
 		PBrush = (Brush)NewLateBinding.LateGet(sender, null, "PBrush", new object[0], null, null, null) ?? Brushes.LightBlue;
 		graphics.FillRectangle(PBrush, 2, 2, rectangle.Width, rectangle.Height);
+		string caption = $"{NewLateBinding.LateGet(sender, null, "Tag", new object[0], null, null, null)}";
 		using (Font font = new Font(FontFamily.GenericSerif, 10f))
 		{
-			SizeF sizeF = graphics.MeasureString($"{NewLateBinding.LateGet(sender, null, "Tag", new object[0], null, null, null)}", font);
+			SizeF sizeF = graphics.MeasureString(caption, font);
 			// Centres the caption on the sender, with 2 pixels added to the vertical position.
 			Point point = new Point(Conversions.ToInteger(Operators.SubtractObject(Operators.DivideObject(NewLateBinding.LateGet(sender, null, "Width", new object[0], null, null, null), 2), sizeF.Width / 2f)), Conversions.ToInteger(Operators.AddObject(Operators.SubtractObject(Operators.DivideObject(NewLateBinding.LateGet(sender, null, "Height", new object[0], null, null, null), 2), sizeF.Height / 2f), 2)));
-			graphics.DrawString($"{NewLateBinding.LateGet(sender, null, "Tag", new object[0], null, null, null)}", font, Brushes.Black, point);
+			graphics.DrawString(caption, font, Brushes.Black, point);
 		}
 		NewLateBinding.LateCall(sender, null, "Refresh", new object[0], null, null, null, true);
 	}
